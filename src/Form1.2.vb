@@ -11,6 +11,85 @@ Partial Public Class Form1
 
 #Region "Componentes"
 
+    Public Sub New()
+        MyBase.New()
+
+        'El Diseñador de Windows Forms requiere esta llamada.
+        InitializeComponent()
+
+        ' Diálogos
+        frmTraerVtas = New frmCnr_TraerVtaPorFecha
+        frmSplash = New frmCnr_Splash
+        frmImp = New frmCnr_ImpReportes
+        frmTraerArchivos = New frmCnr_Transf
+        frmHisVta = New frmCnr_HistVtas
+        frmAltaLoc = New frmCnr_AltaLoc
+        frmAcercaDe = New frmCnr_AcercaDe
+        frmPlus = New frmCnr_Plus
+        frmCatPlus = New frmCnr_CatPlus
+        frmAcceso = New frmCnr_Acceso
+        frmFin = New frmCnr_Fin
+        frmModPsw = New frmCnr_ModPsw
+        frmMsgConecSql = New frmCnr_MsgConecSql
+
+        ' Clases auxiliares
+        claLicMacAdr = New claseMacAdr
+        claLicMacAdrVista = New claseMacAdrVista
+        claLeerSSkey = New claseLeerSSkey
+        claLeerLicPc = New claseAccesaLicPc
+        claValFormatoFecha = New claseValidarFormatoFecha
+        claVersionAut = New claseVersionAutorizada
+        InstalaLicencia = New claseInstalaLicencia
+        claValUtiKeyDoc = New claseValidaUtiKeyDoc
+        FuncCls = New EncDecMD5
+        claLic = New claseLicenciamiento
+        claManUsu = New claseManualUsuario
+        claLeerLicmacAdr = New claseLeerLicMacAdr
+
+        ' Librerías
+        ActualizaSsDat = New dllActualizaSsDat.claActSsDat
+        ActualizaSskey = New dllActualizaSsKey.claActSsKey
+        InstServSierra = New dllInstServSierra.claInstServSierra
+        ZipForge1 = New ComponentAce.Compression.ZipForge.ZipForge
+
+        ' Conexiones y adaptadores
+        cnnBDCnr = New SqlClient.SqlConnection
+        cnnBDCnr2 = New SqlClient.SqlConnection
+        cnnBDPdv = New SqlClient.SqlConnection
+        cnnBDSum = New SqlClient.SqlConnection
+        cnnBD = New SqlClient.SqlConnection
+        cnnBDAut = New SqlClient.SqlConnection
+        dapLoc = New SqlClient.SqlDataAdapter
+        dapTem = New SqlClient.SqlDataAdapter
+        dapCdx = New SqlClient.SqlDataAdapter
+        dapPlu = New SqlClient.SqlDataAdapter
+        dapCnr = New SqlClient.SqlDataAdapter
+        dapVersion = New SqlClient.SqlDataAdapter
+        dapLic = New SqlClient.SqlDataAdapter
+        cmdDatos = New SqlClient.SqlCommand
+
+        ' Carpetas
+        strPathDocs = Mid(CurDir(), 1, 2) & "\SierraDocs"
+        strDirUti = "\Utilerias Sierra\"
+        strDirZalvirio = "\Cumbre"
+        strSis = "CNR"
+        strCarpReport = strPathDocs & "\Cnr"
+        intSegundos = 10
+
+        ' Archivos de transferencia
+        strOrder = "ORDER.QUE"
+        strOrder1 = "ORDER1.QUE"
+        strPosb = "POS-B"
+        strPosbxxx = "POS-B.XXX"
+        strPposb = "PPOS-B"
+        strPluToCsv = "PLUTOCSV.TXT"
+        strRpt = "SUMPOS.RPT"
+        strPathPos = "/Pos/"
+        strPath4 = "/Pos/Baks/"
+        strPathPos2 = Mid(CurDir(), 1, 2) & "\Pos"
+        strDestino = Mid(CurDir(), 1, 2) & "\Pos"
+
+    End Sub
 
 #End Region
 

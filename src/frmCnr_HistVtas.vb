@@ -137,8 +137,8 @@ Partial Public Class frmCnr_HistVtas
                     modClave = txtLoc.Text
                     ' DateSerial keeps only the date part of each picker's text. These values
                     ' replace the ones Ejecuta_Proceso stored for printing.
-                    modFechaIni = DateSerial(Year(CDate(dtpFechaIni.Text)), Month(CDate(dtpFechaIni.Text)), Day(CDate(dtpFechaIni.Text)))
-                    modFechaFin = DateSerial(Year(CDate(dtpFechaFin.Text)), Month(CDate(dtpFechaFin.Text)), Day(CDate(dtpFechaFin.Text)))
+                    modFechaIni = DateSerial(Year(CDate(dtpFechaIni.Text)), Month(CDate(dtpFechaIni.Text)), DateAndTime.Day(CDate(dtpFechaIni.Text)))
+                    modFechaFin = DateSerial(Year(CDate(dtpFechaFin.Text)), Month(CDate(dtpFechaFin.Text)), DateAndTime.Day(CDate(dtpFechaFin.Text)))
                     frmImp.ShowDialog()
                 Catch ex As Exception
                 End Try

@@ -1,0 +1,3 @@
+Public Class frmCnr_ImpReportes
+    Inherits Form
+End Class

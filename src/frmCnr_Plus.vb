@@ -1,0 +1,3 @@
+Public Class frmCnr_Plus
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmCnr_TraerVtaPorFecha
+    Inherits Form
+End Class

@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# Compila y arranca SelviRo bajo Mono en la pantalla $DISPLAY (en un Xvfb propio si no hay).
+set -eo pipefail
+cd "$(dirname "$0")"
+if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
+    apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb
+fi
+dotnet build src/SelviRo.vbproj -nologo -v q
+if [ -z "$DISPLAY" ]; then
+    Xvfb :98 -screen 0 1280x1024x24 >/dev/null 2>&1 & trap 'kill $!' EXIT
+    export DISPLAY=:98; sleep 1
+fi
+export MONO_IOMAP=all
+cd src/bin/Debug/net48
+mono SelviRo.exe

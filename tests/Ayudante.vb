@@ -1,0 +1,64 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Corre el código de las pruebas en un hilo de interfaz propio, cierra los cuadros de mensaje que
+''' abre el programa anotando su texto, y llama a los métodos privados de las formas.
+''' </summary>
+Public Module Ayudante
+
+    ''' <summary>Lo que contestan los cuadros de mensaje (Yes en los que preguntan).</summary>
+    Public Respuesta As DialogResult = DialogResult.Yes
+    ''' <summary>Lo que hace una prueba con cada diálogo propio (no mensaje) que se abre.</summary>
+    Public AlAbrir As Action(Of Form)
+
+    Public Function EnUI(ByVal accion As Action) As List(Of String)
+        Dim mensajes As New List(Of String)
+        Dim errorUI As Exception = Nothing
+        Dim hilo As New Thread(Sub()
+                                   Dim tmr As New System.Windows.Forms.Timer With {.Interval = 150}
+                                   AddHandler tmr.Tick, Sub() Atender(mensajes)
+                                   tmr.Start()
+                                   Try
+                                       accion()
+                                   Catch ex As Exception
+                                       errorUI = ex
+                                   End Try
+                                   tmr.Stop()
+                               End Sub)
+        hilo.SetApartmentState(ApartmentState.STA)
+        hilo.Start()
+        If Not hilo.Join(120000) Then Throw New TimeoutException(String.Join(" | ", mensajes))
+        AlAbrir = Nothing
+        If errorUI IsNot Nothing Then Throw New Exception(errorUI.Message & " | " & String.Join(" | ", mensajes), errorUI)
+        Return mensajes
+    End Function
+
+    Private Sub Atender(ByVal mensajes As List(Of String))
+        For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If frm.GetType().Name = "MessageBoxForm" Then
+                mensajes.Add(CStr(frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
+                Dim botones() As Button = frm.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+                Dim boton As Button = botones.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.DialogResult = Respuesta)
+                If boton Is Nothing Then boton = botones.First(Function(b) b IsNot Nothing)
+                boton.PerformClick()
+            ElseIf frm.Modal And AlAbrir IsNot Nothing And frm.Tag Is Nothing Then
+                frm.Tag = "atendida"
+                AlAbrir(frm)
+            End If
+        Next
+    End Sub
+
+    Public Function Llamar(ByVal objeto As Object, ByVal metodo As String, ParamArray args() As Object) As Object
+        Return objeto.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(objeto, args)
+    End Function
+
+    Public Function Campo(ByVal objeto As Object, ByVal nombre As String) As Object
+        Return objeto.GetType().GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(objeto)
+    End Function
+
+    Public Sub Asignar(ByVal objeto As Object, ByVal nombre As String, ByVal valor As Object)
+        objeto.GetType().GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).SetValue(objeto, valor)
+    End Sub
+
+End Module
