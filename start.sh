@@ -1,13 +1,17 @@
 #!/usr/bin/env bash
-# Compila y arranca SelviRo bajo Mono en la pantalla $DISPLAY (en un Xvfb propio si no hay).
+# Arranca el stand-in de SQL Server (datos en ~/.selviro/sql) y SelviRo bajo Mono en la pantalla $DISPLAY (en un Xvfb propio si no hay).
 set -eo pipefail
 cd "$(dirname "$0")"
 if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
     apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb
 fi
-dotnet build src/SelviRo.vbproj -nologo -v q
+dotnet build stubs/SqlServer/SqlServer.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build src/SelviRo.vbproj -nologo -v q -clp:ErrorsOnly
+mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 1433 "$HOME/.selviro/sql" BDCnr=src/BDCnr.sql & SPID=$!
+trap 'kill $SPID' EXIT
 if [ -z "$DISPLAY" ]; then
-    Xvfb :98 -screen 0 1280x1024x24 >/dev/null 2>&1 & trap 'kill $!' EXIT
+    Xvfb :98 -screen 0 1280x1024x24 >/dev/null 2>&1 & XPID=$!
+    trap 'kill $SPID $XPID' EXIT
     export DISPLAY=:98; sleep 1
 fi
 export MONO_IOMAP=all

@@ -1,14 +1,18 @@
 #!/usr/bin/env bash
-# Compila el programa, los stand-ins y las pruebas, y corre las pruebas bajo Mono en Xvfb.
+# Compila el programa, los stand-ins y las pruebas; arranca el stand-in de SQL Server con el
+# esquema de BDCnr y corre las pruebas bajo Mono en Xvfb.
 set -eo pipefail
 cd "$(dirname "$0")"
 if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
     apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb
 fi
-dotnet build tests/SelviRo.Tests.vbproj -nologo -v q
+dotnet build stubs/SqlServer/SqlServer.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build tests/SelviRo.Tests.vbproj -nologo -v q -clp:ErrorsOnly
+datos=$(mktemp -d)
+mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 1433 "$datos" BDCnr=src/BDCnr.sql & SPID=$!
 Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 & XPID=$!
-trap 'kill $XPID' EXIT
-sleep 1
+trap 'kill $XPID $SPID; rm -rf "$datos"' EXIT
+sleep 2
 export DISPLAY=:97 MONO_IOMAP=all
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 cd tests/bin/Debug/net48

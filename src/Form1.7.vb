@@ -427,7 +427,7 @@ Partial Public Class Form1
 
             If Not dasLoc Is Nothing Then
                 grdLoc.DataSource = dasLoc.Tables("TblGrid")
-                grdLoc.TableStyles.Add(DataGridTableStyle1)
+                If Not grdLoc.TableStyles.Contains(DataGridTableStyle1) Then grdLoc.TableStyles.Add(DataGridTableStyle1)
                 davLoc = dasLoc.Tables("TblGrid").DefaultView
 
                 ' Reselects the previous row intSel only when the grid already has a current row.

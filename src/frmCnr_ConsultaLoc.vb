@@ -191,7 +191,7 @@ Public Class frmCnr_ConsultaLoc
                 grdLoc.DataSource = dasLoc.Tables.Item("TblGrid")
                 ' The style's MappingName "TblGrid" must match the table name used in Fill, or the
                 ' column styles are not applied.
-                grdLoc.TableStyles.Add(DataGridTableStyle1)
+                If Not grdLoc.TableStyles.Contains(DataGridTableStyle1) Then grdLoc.TableStyles.Add(DataGridTableStyle1)
                 davLoc = dasLoc.Tables.Item("TblGrid").DefaultView
 
                 If grdLoc.CurrentRowIndex <> -1 Then

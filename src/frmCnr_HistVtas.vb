@@ -397,7 +397,7 @@ Partial Public Class frmCnr_HistVtas
             dapCdx.Fill(dasCdx, "CnrCdx")
             If Not dasCdx Is Nothing Then
                 'Agrega filtro de columnas
-                grdCdx.TableStyles.Add(DataGridTableStyle1)
+                If Not grdCdx.TableStyles.Contains(DataGridTableStyle1) Then grdCdx.TableStyles.Add(DataGridTableStyle1)
 
                 'Asigna origen de información al datagrid
                 grdCdx.DataSource = dasCdx.Tables("CnrCdx")

@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Threading
+Imports SelviRo
 
 ''' <summary>
 ''' Corre el código de las pruebas en un hilo de interfaz propio, cierra los cuadros de mensaje que
@@ -60,5 +61,42 @@ Public Module Ayudante
     Public Sub Asignar(ByVal objeto As Object, ByVal nombre As String, ByVal valor As Object)
         objeto.GetType().GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).SetValue(objeto, valor)
     End Sub
+
+End Module
+
+''' <summary>
+''' BDCnr en el stand-in: la primera llamada hace lo que Form1_Load hace después de sus revisiones
+''' con la base (Define_conexion y Verifica_Version sobre la base nueva) y guarda lo que vio.
+''' </summary>
+Public Module BaseDatos
+
+    Public MensajesVersion As List(Of String)
+
+    Public Function Preparar() As SelviRo.Form1
+        Dim frm As SelviRo.Form1 = Nothing
+        Dim mensajes = EnUI(Sub()
+                                frm = New SelviRo.Form1
+                                Llamar(frm, "Define_conexion")
+                                If MensajesVersion Is Nothing Then Llamar(frm, "Verifica_Version")
+                            End Sub)
+        If MensajesVersion Is Nothing Then MensajesVersion = mensajes
+        modRemAut = 5
+        Return frm
+    End Function
+
+    Public Function Escalar(ByVal strSql As String) As Object
+        Using cnn As New SqlClient.SqlConnection(modstrCnnBDCNR)
+            cnn.Open()
+            Return New SqlClient.SqlCommand(strSql, cnn).ExecuteScalar()
+        End Using
+    End Function
+
+    Public Function Tabla(ByVal strSql As String) As DataTable
+        Dim dt As New DataTable
+        Using cnn As New SqlClient.SqlConnection(modstrCnnBDCNR)
+            Call New SqlClient.SqlDataAdapter(strSql, cnn).Fill(dt)
+        End Using
+        Return dt
+    End Function
 
 End Module
