@@ -100,3 +100,23 @@ Public Module BaseDatos
     End Function
 
 End Module
+
+''' <summary>Carpetas TrfCnr del programa, con las rutas que arma Form1.</summary>
+Public Module Carpetas
+
+    Public Function Ruta(ByVal strRuta As String) As String
+        Return strRuta.Replace("\"c, "/"c)
+    End Function
+
+    Public Sub Crear_TrfCnr()
+        IO.Directory.CreateDirectory(Ruta(mstrPathTrf))
+        IO.Directory.CreateDirectory(Ruta(mstrPathBak))
+    End Sub
+
+    Public Function Entradas(ByVal strZip As String) As List(Of String)
+        Using zip = IO.Compression.ZipFile.OpenRead(Ruta(strZip))
+            Return zip.Entries.Select(Function(e) e.FullName).OrderBy(Function(n) n).ToList()
+        End Using
+    End Function
+
+End Module
