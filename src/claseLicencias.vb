@@ -82,7 +82,7 @@ Public Class claseMacAdr
     ''' Seis dígitos que se derivan de la dirección MAC (12 dígitos hexadecimales).
     ''' </summary>
     Public Shared Function Licencia_Mac(ByVal strMac As String) As String
-        Return Format(CLng("&H" & Mid(strMac, 1, 6)) Xor CLng("&H" & Mid(strMac, 7, 6)) Mod 1000000, "000000")
+        Return Format((CLng("&H" & Mid(strMac, 1, 6)) Xor CLng("&H" & Mid(strMac, 7, 6))) Mod 1000000, "000000")
     End Function
 End Class
 
