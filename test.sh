@@ -9,15 +9,17 @@ fi
 dotnet build stubs/SqlServer/SqlServer.vbproj -nologo -v q -clp:ErrorsOnly
 dotnet build tests/SelviRo.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 datos=$(mktemp -d)
+export programfiles="$datos/ProgramFiles"
+bash stubs/instalar.sh "$programfiles" "$PWD/tests/bin/Debug/net48"
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 1433 "$datos" BDCnr=src/BDCnr.sql & SPID=$!
 Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 & XPID=$!
-trap 'kill $XPID $SPID; rm -rf "$datos"' EXIT
+trap 'kill $XPID $SPID 2>/dev/null; rm -rf "$datos"' EXIT
 sleep 2
 export DISPLAY=:97 MONO_IOMAP=all
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 cd tests/bin/Debug/net48
 set +e
-mono "$runner" SelviRo.Tests.dll -parallel none | tee xunit.out
+mono "$runner" SelviRo.Tests.dll -parallel none -noappdomain | tee xunit.out
 rc=${PIPESTATUS[0]}
 set -e
 tot=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' xunit.out | tail -1 | tr -dc '0-9,' )

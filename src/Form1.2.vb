@@ -68,6 +68,10 @@ Partial Public Class Form1
         dapLic = New SqlClient.SqlDataAdapter
         cmdDatos = New SqlClient.SqlCommand
 
+        ' Arreglos del análisis: localidades 1-9, horas 0-24, pagos 1-9, supercategorías 0-8
+        ReDim ctrlVtaLoc(9), ctrlPloc(9), ctrlVtaHora(24), ctrlPHora(24), ctrlPago(9), ctrlPPago(9), ctrlVtaSup(8), ctrlSupT(8), ctrlPSup(8)
+        ReDim dblTotalLoc(9), dblTotalHor(24), dblTotalPago(9), dblTotalSup(8), dblSupP(8), strSupT(8)
+
         ' Carpetas
         strPathDocs = Mid(CurDir(), 1, 2) & "\SierraDocs"
         strDirUti = "\Utilerias Sierra\"

@@ -1,0 +1,13 @@
+#!/usr/bin/env bash
+# Compila las herramientas de la sucursal (stand-ins) y las deja donde Validar_CarpetaTrf las
+# busca: $1 es la carpeta "programfiles". Crea también la carpeta Pos del punto de venta en la
+# raíz de la carpeta de trabajo $2 (Mid(CurDir(), 1, 2) & "\Pos").
+set -eo pipefail
+cd "$(dirname "$0")"
+destino="$1/Cumbre/Comunicación Remota/TrfCnr/Transf"
+mkdir -p "$destino" "$1/Utilerias Sierra/Utilerias de Base de Datos SQL" "${2:0:2}/Pos"
+for t in SNC_Export SUMPOS32 notepad wget; do
+    dotnet build $t/$t.vbproj -nologo -v q -clp:ErrorsOnly >/dev/null
+done
+cp SNC_Export/bin/Debug/net48/SNC_Export.exe SUMPOS32/bin/Debug/net48/SUMPOS32.exe notepad/bin/Debug/net48/notepad.exe SNC_Export/POSB_CSV "$destino/"
+cp wget/bin/Debug/net48/wget.exe "$1/Utilerias Sierra/Utilerias de Base de Datos SQL/"
