@@ -13,8 +13,12 @@ Public Module Ayudante
     ''' <summary>Lo que hace una prueba con cada diálogo propio (no mensaje) que se abre.</summary>
     Public AlAbrir As Action(Of Form)
 
+    ''' <summary>Los mensajes de la llamada a EnUI en curso.</summary>
+    Public Mensajes As List(Of String)
+
     Public Function EnUI(ByVal accion As Action) As List(Of String)
         Dim mensajes As New List(Of String)
+        Ayudante.Mensajes = mensajes
         Dim errorUI As Exception = Nothing
         Dim hilo As New Thread(Sub()
                                    Dim tmr As New System.Windows.Forms.Timer With {.Interval = 150}
@@ -33,6 +37,21 @@ Public Module Ayudante
         AlAbrir = Nothing
         If errorUI IsNot Nothing Then Throw New Exception(errorUI.Message & " | " & String.Join(" | ", mensajes), errorUI)
         Return mensajes
+    End Function
+
+    ''' <summary>Procesa los eventos de la interfaz hasta que la condición se cumple.</summary>
+    Public Sub Esperar(ByVal condicion As Func(Of Boolean))
+        Dim limite As Date = Now.AddSeconds(60)
+        While Not condicion() And Now < limite
+            Application.DoEvents()
+            Thread.Sleep(50)
+        End While
+    End Sub
+
+    ''' <summary>Los renglones que muestra el visor de un frmCnr_ImpReportes, como texto.</summary>
+    Public Function Renglones_reporte(ByVal frm As Form) As List(Of String)
+        Dim grd As DataGridView = frm.Controls(0).Controls.OfType(Of DataGridView)().First()
+        Return CType(grd.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) String.Join("|", r.Row.ItemArray.Select(Function(x) Convert.ToString(x).Trim()))).ToList()
     End Function
 
     Private Sub Atender(ByVal mensajes As List(Of String))
@@ -80,7 +99,7 @@ Public Module BaseDatos
                                 If MensajesVersion Is Nothing Then Llamar(frm, "Verifica_Version")
                             End Sub)
         If MensajesVersion Is Nothing Then MensajesVersion = mensajes
-        modRemAut = 5
+        modRemAut = 99
         Return frm
     End Function
 

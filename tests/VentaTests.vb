@@ -51,7 +51,90 @@ Public Class VentaTests
                  End Sub)
             Assert.Equal(peticiones, web.Peticiones)
             Assert.Equal("400.00", frm.lblVentaTotal.Text)
+
+            ' Ventas del día, después de imprimir el análisis (reporte 1): otra vez el análisis y el
+            ' reporte de SUMPOS32 en notepad.
+            Dim reporte As List(Of String) = Nothing
+            AlAbrir = Sub(f)
+                          reporte = Renglones_reporte(f)
+                          f.Close()
+                      End Sub
+            Dim lineaNotepad As String = Nothing
+            Dim vigia As New Threading.Thread(Sub()
+                                                  Dim limite As Date = Now.AddSeconds(60)
+                                                  While Now < limite
+                                                      ' Bajo Mono el proceso se llama mono-sgen; su línea de órdenes dice cuál es.
+                                                      For Each p In Process.GetProcesses()
+                                                          Dim strLinea As String = ""
+                                                          Try
+                                                              strLinea = File.ReadAllText("/proc/" & p.Id & "/cmdline").Replace(Chr(0), " ")
+                                                          Catch ex As IOException
+                                                          End Try
+                                                          If strLinea.Contains("notepad.exe") Then
+                                                              Threading.Thread.Sleep(500)
+                                                              lineaNotepad = strLinea
+                                                              p.Kill()
+                                                          End If
+                                                      Next
+                                                      If lineaNotepad IsNot Nothing Then Exit While
+                                                      Threading.Thread.Sleep(100)
+                                                  End While
+                                              End Sub)
+            vigia.Start()
+            EnUI(Sub()
+                     modRep = 1
+                     Llamar(frm, "Inicia_camposCalcular")
+                     Llamar(frm, "Proc_exhibeReporte")
+                 End Sub)
+            vigia.Join()
+            Assert.Contains("Venta|400.00|", reporte)
+            Assert.Contains("COMIDA|300.00|75.0%", reporte)
+            Assert.Contains("notepad.exe SUMPOS.RPT", lineaNotepad)
+            Dim rpt As String = File.ReadAllText(Ruta(mstrPathTrf & "\SUMPOS.RPT"))
+            Assert.Matches("10001  TACOS\s+2\.00\s+200\.00", rpt)
+            Assert.Matches("TOTAL VENTA\s+400\.00", rpt)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Traer_todas_las_sucursales_trae_un_dia_anterior_de_cada_una()
+        Using web As New ServidorWeb(18083)
+            Dim frm As Form1 = Form1_Listo()
+            Escalar("DELETE FROM CnrLoc")
+            Alta_sucursal("201", web.Url, "0")
+            Alta_sucursal("202", web.Url, "0")
+            Alta_sucursal("203", "http://127.0.0.1:18999", "0")
+            Dim dia As Date = Today.AddDays(-2)
+            web.Archivos("/Pos/Baks/" & BK(dia)) = ZipDelDia()
+            For Each strClave As String In {"201", "202", "203"}
+                File.Delete(Ruta(mstrPathBak & "\" & strClave & "-" & dia.Year & ".zip"))
+            Next
+            Dim mensajes = EnUI(Sub()
+                                    frm.dtpFecha.Value = dia
+                                    Llamar(frm, "Exhibe_grid")
+                                    Llamar(frm, "mnuTraerTodasLoc_Click", Nothing, EventArgs.Empty)
+                                    Esperar(Function() Ayudante.Mensajes.Count > 0)
+                                End Sub)
+            Assert.Equal({"Fueron transferidas 2 de 3 sucursales."}, mensajes)
+            Assert.Equal({BK(dia)}, Entradas(mstrPathBak & "\201-" & dia.Year & ".zip"))
+            Assert.Equal({BK(dia)}, Entradas(mstrPathBak & "\202-" & dia.Year & ".zip"))
+            Assert.False(File.Exists(Ruta(mstrPathBak & "\203-" & dia.Year & ".zip")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Modificar_fecha_minima_la_guarda_y_Leer_parametrosTem_la_lee()
+        Dim frm As Form1 = Form1_Listo()
+        Dim fecha As New Date(2025, 3, 4)
+        EnUI(Sub()
+                 Llamar(frm, "mnuModFecMin_Click", Nothing, EventArgs.Empty)
+                 frm.dtpFechaMin.Value = fecha
+                 Llamar(frm, "btnGrabarFecMin_Click", Nothing, EventArgs.Empty)
+                 modFechaMin = Today
+                 Llamar(frm, "Leer_parametrosTem")
+             End Sub)
+        Assert.Equal(fecha, CDate(Escalar("SELECT CnrTem_FecMin FROM CnrTem")))
+        Assert.Equal(fecha, modFechaMin)
     End Sub
 
     <Fact>
