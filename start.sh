@@ -3,6 +3,7 @@
 # stand-in de SQL Server (datos en ~/.selviro/sql) y SelviRo bajo Mono en la pantalla $DISPLAY (en un Xvfb propio si no hay).
 set -eo pipefail
 cd "$(dirname "$0")"
+export MONO_IOMAP=all
 if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
     apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb
 fi
@@ -17,6 +18,5 @@ if [ -z "$DISPLAY" ]; then
     trap 'kill $SPID $XPID 2>/dev/null' EXIT
     export DISPLAY=:98; sleep 1
 fi
-export MONO_IOMAP=all
 cd src/bin/Debug/net48
 mono SelviRo.exe

@@ -3,6 +3,7 @@
 # esquema de BDCnr y corre las pruebas bajo Mono en Xvfb.
 set -eo pipefail
 cd "$(dirname "$0")"
+export MONO_IOMAP=all
 if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
     apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb
 fi
@@ -15,7 +16,7 @@ mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 1433 "$datos" BDCnr=src/BDCnr
 Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 & XPID=$!
 trap 'kill $XPID $SPID 2>/dev/null; rm -rf "$datos"' EXIT
 sleep 2
-export DISPLAY=:97 MONO_IOMAP=all
+export DISPLAY=:97
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 cd tests/bin/Debug/net48
 set +e

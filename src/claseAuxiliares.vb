@@ -33,14 +33,15 @@ Public Class claseResizeForm
 End Class
 
 ''' <summary>
-''' Crea las carpetas de llaves (WinLic) y documentos (SierraDocs) del sistema; si no es posible,
+''' Crea las carpetas de llaves (WinLic) y documentos (SierraDocs, con la bitácora de Pdv) del
+''' sistema; si no es posible,
 ''' mBolValUtiKeyDoc detiene el inicio.
 ''' </summary>
 Public Class claseValidaUtiKeyDoc
     Public Sub ValidarUtiKeyDoc()
         Try
             Directory.CreateDirectory(modPathLics)
-            Directory.CreateDirectory(Mid(CurDir(), 1, 2) & "\SierraDocs")
+            Directory.CreateDirectory(Mid(CurDir(), 1, 2) & "\SierraDocs\Pdv")
             mBolValUtiKeyDoc = False
         Catch ex As Exception
             mBolValUtiKeyDoc = True

@@ -110,6 +110,13 @@ Public Module BaseDatos
         End Using
     End Function
 
+    Public Function Escalar_en(ByVal strBase As String, ByVal strSql As String) As Object
+        Using cnn As New SqlClient.SqlConnection(modstrCnnBDCNR.Replace("Initial Catalog=BDCnr", "Initial Catalog=" & strBase))
+            cnn.Open()
+            Return New SqlClient.SqlCommand(strSql, cnn).ExecuteScalar()
+        End Using
+    End Function
+
     Public Function Tabla(ByVal strSql As String) As DataTable
         Dim dt As New DataTable
         Using cnn As New SqlClient.SqlConnection(modstrCnnBDCNR)

@@ -63,7 +63,10 @@ Public Module Consultas
 
         m = Regex.Match(strSql, "^(?:EXEC\s+)?sp_attach_db\s+'([^']*)'\s*,\s*'([^']*)'", RegexOptions.IgnoreCase)
         If m.Success Then
+            ' SQL Server en Windows no distingue mayúsculas en la ruta del .mdf.
             Dim strDatos As String = m.Groups(2).Value.Replace("\"c, "/"c)
+            Dim strCarpeta As String = Path.GetDirectoryName(strDatos)
+            If Directory.Exists(strCarpeta) Then strDatos = If(Directory.GetFiles(strCarpeta).FirstOrDefault(Function(x) String.Equals(x, strDatos, StringComparison.OrdinalIgnoreCase)), strDatos)
             If Not File.Exists(strDatos) Then Throw New FileNotFoundException("No existe " & strDatos)
             SyncLock adjuntas
                 adjuntas(m.Groups(1).Value) = strDatos
@@ -96,6 +99,8 @@ Public Module Consultas
             strSql = Regex.Replace(strSql, "\b(small)?datetime\b", "fecha_text", RegexOptions.IgnoreCase)
         End If
         strSql = Regex.Replace(strSql, "(?<![\w'])N'", "'")
+        ' T-SQL convierte el texto a número al compararlo con LEN(...); SQLite no.
+        strSql = Regex.Replace(strSql, "(LEN\([^)]*\)\s*(?:=|<>|<=|>=|<|>)\s*)'(\d+)'", "$1$2", RegexOptions.IgnoreCase)
 
         Using cmd As New SqliteCommand(strSql, cnn)
             If parametros IsNot Nothing Then

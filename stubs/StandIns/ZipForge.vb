@@ -39,12 +39,17 @@ Namespace ComponentAce.Compression.ZipForge
             Next
         End Sub
 
-        ''' <summary>Extrae a BaseDir las entradas que cumplen la máscara; falla si no hay ninguna.</summary>
+        ''' <summary>
+        ''' Extrae a BaseDir, con sus carpetas, las entradas que cumplen la máscara; falla si no hay
+        ''' ninguna.
+        ''' </summary>
         Public Sub ExtractFiles(ByVal strMascara As String)
             Dim lista As List(Of ZipArchiveEntry) = Entradas(strMascara)
             If lista.Count = 0 Then Throw New FileNotFoundException("No existe " & strMascara)
             For Each entrada As ZipArchiveEntry In lista
-                entrada.ExtractToFile(Path.Combine(Ruta(BaseDir), entrada.FullName), True)
+                Dim strDestino As String = Path.Combine(Ruta(BaseDir), Ruta(entrada.FullName))
+                Directory.CreateDirectory(Path.GetDirectoryName(strDestino))
+                entrada.ExtractToFile(strDestino, True)
             Next
         End Sub
 
