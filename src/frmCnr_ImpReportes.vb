@@ -53,7 +53,7 @@ Public Class frmCnr_ImpReportes
                     strTitulo = "Ventas por " & IIf(modGra = "1", "día del mes", "fecha") & " " & modLoc & " del " & modFec1 & " al " & modFec2
                     vista = Consulta("SELECT " & strGrupo & ", SUM(aVen) AS aVen FROM vwVta WHERE Afec >= @Ini AND Afec <= @Fin" & _
                                      IIf(modLoc = "", "", " AND Aloc = @Loc") & " GROUP BY " & strGrupo & " ORDER BY " & strGrupo, _
-                                     "@Ini", modFechaIni, "@Fin", modFechaFin, "@Loc", modLoc)
+                                     "@Ini", Fecha_sql(modFechaIni), "@Fin", Fecha_sql(modFechaFin), "@Loc", modLoc)
             End Select
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Reportes", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -64,6 +64,14 @@ Public Class frmCnr_ImpReportes
         ' La vista se entrega para un solo reporte.
         modDataView = Nothing
     End Sub
+
+    ''' <summary>
+    ''' modFechaIni y modFechaFin llegan como aaaaMMdd (Ejecuta_Proceso) o como fecha (la impresión
+    ''' del historial); la consulta las toma como aaaaMMdd.
+    ''' </summary>
+    Private Function Fecha_sql(ByVal strFecha As String) As String
+        Return IIf(IsDate(strFecha), Format(CDate(strFecha), "yyyyMMdd"), strFecha)
+    End Function
 
     ''' <summary>Renglones de BDCnr de una consulta con sus parámetros (nombre, valor, ...).</summary>
     Private Function Consulta(ByVal strSql As String, ParamArray parametros() As Object) As DataView

@@ -65,6 +65,8 @@ Public Module Ayudante
             ElseIf frm.Modal And AlAbrir IsNot Nothing And frm.Tag Is Nothing Then
                 frm.Tag = "atendida"
                 AlAbrir(frm)
+                ' Un diálogo que se cierra puede volver a mostrarse (ShowDialog otra vez).
+                If Not frm.Visible Then frm.Tag = Nothing
             End If
         Next
     End Sub
