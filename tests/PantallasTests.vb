@@ -43,6 +43,26 @@ Public Class PantallasTests
     End Sub
 
     <Fact>
+    Public Sub Catalogo_filtra_un_rango_de_plus_cuenta_cada_nivel_e_imprime_el_reporte_3()
+        Preparar()
+        Escalar("DELETE FROM CnrCat")
+        Escalar("INSERT INTO CnrCat VALUES ('1','COMIDA','COM','0','0','0'), ('12','TACOS','TAC','0','0','0'), ('123','PASTOR','PAS','0','0','0'), ('12301','TACO PASTOR','TP','20','22','25'), ('12302','GRINGA','GR','30','33','35'), ('2','BEBIDAS','BEB','0','0','0'), ('20001','REFRESCO','REF','15','15','15')")
+        Dim frm As New frmCnr_CatPlus
+        Dim titulo As String = Nothing
+        Dim renglones = Reporte(Sub()
+                                    frm.Show()
+                                    Assert.Equal({"7", "2", "1", "1", "3"}, {frm.lblTot.Text, frm.lblSup.Text, frm.lblCat.Text, frm.lblSub.Text, frm.lblPlu.Text})
+                                    frm.ctxtPluIni.Text = "12"
+                                    frm.ctxtPluFin.Text = "12399"
+                                    Assert.Equal({"4", "0", "1", "1", "2"}, {frm.lblTot.Text, frm.lblSup.Text, frm.lblCat.Text, frm.lblSub.Text, frm.lblPlu.Text})
+                                    Llamar(frm, "tbaPrincipal_ButtonClick", frm.tbaPrincipal, Boton(frm.tbaPrincipal, 3))
+                                    frm.Close()
+                                End Sub, titulo)
+        Assert.Equal({"12", "123", "12301", "12302"}, renglones.Select(Function(r) r.Split("|"c)(0)))
+        Assert.Equal("Catálogo de PLUs: 0 supercategorías, 1 categorías, 1 subcategorías, 2 PLUs", titulo)
+    End Sub
+
+    <Fact>
     Public Sub Historial_filtra_sucursal_y_fechas_con_totales_y_promedios_e_imprime_los_reportes_6_y_7()
         Preparar()
         Escalar("DELETE FROM CnrCdx")
