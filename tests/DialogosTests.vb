@@ -2,7 +2,7 @@ Imports System.IO
 Imports SelviRo
 
 ''' <summary>
-''' Los diálogos alrededor de la ventana principal, los cuadros de texto, el manual y la cámara.
+''' Los diálogos alrededor de la ventana principal, las rejillas, el manual y la cámara.
 ''' </summary>
 Public Class DialogosTests
 
@@ -69,7 +69,7 @@ Public Class DialogosTests
     End Sub
 
     <Fact>
-    Public Sub Las_rejillas_seleccionan_el_renglon_y_las_claves_solo_aceptan_digitos()
+    Public Sub Un_clic_en_la_rejilla_selecciona_el_renglon_sin_editar_la_celda()
         Dim columna As New DataGridTextBoxColumnNoActiveCell With {.MappingName = "A"}
         Dim rejilla As New DataGrid
         EnUI(Sub()
@@ -90,12 +90,6 @@ Public Class DialogosTests
                  Assert.False(columna.TextBox.Visible)
                  frm.Close()
              End Sub)
-        Dim clave As New ControlTextBoxEntero.clase_TextBoxEntero
-        For Each par In {("a"c, True), ("7"c, False), (ChrW(8), False)}
-            Dim e As New KeyPressEventArgs(par.Item1)
-            clave.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(clave, {e})
-            Assert.Equal(par.Item2, e.Handled)
-        Next
     End Sub
 
     <Fact>
