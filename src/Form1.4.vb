@@ -6,7 +6,7 @@ Partial Public Class Form1
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
-        Me.grdLoc = New System.Windows.Forms.DataGrid
+        Me.grdLoc = New DataGridVistaVacia
         Me.DataGridTableStyle1 = New System.Windows.Forms.DataGridTableStyle
         Me.Cve = New SelviRo.DataGridTextBoxColumnNoActiveCell
         Me.Sucursal = New SelviRo.DataGridTextBoxColumnNoActiveCell

@@ -424,7 +424,7 @@ Partial Public Class Form1
     ''' bound to the grid. If the names differ, the grid falls back to its default columns.
     ''' </summary>
     Friend WithEvents DataGridTableStyle1 As System.Windows.Forms.DataGridTableStyle
-    Friend WithEvents grdLoc As System.Windows.Forms.DataGrid
+    Friend WithEvents grdLoc As DataGridVistaVacia
     Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents mnuAltaLoc As System.Windows.Forms.MenuItem

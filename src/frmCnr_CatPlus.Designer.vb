@@ -34,7 +34,7 @@ Partial Class frmCnr_CatPlus
     Friend WithEvents DataGridTextBoxColumnNoActiveCell2 As SelviRo.DataGridTextBoxColumnNoActiveCell
     Friend WithEvents DataGridTextBoxColumnNoActiveCell3 As SelviRo.DataGridTextBoxColumnNoActiveCell
     Friend WithEvents DataGridTextBoxColumnNoActiveCell4 As SelviRo.DataGridTextBoxColumnNoActiveCell
-    Friend WithEvents grdPlu As System.Windows.Forms.DataGrid
+    Friend WithEvents grdPlu As DataGridVistaVacia
     Friend WithEvents DataGridTextBoxColumn1 As SelviRo.DataGridTextBoxColumnNoActiveCell
     Friend WithEvents DataGridTextBoxColumn2 As SelviRo.DataGridTextBoxColumnNoActiveCell
     Friend WithEvents lblTot As System.Windows.Forms.Label
@@ -64,7 +64,7 @@ Partial Class frmCnr_CatPlus
         Me.lblCat = New System.Windows.Forms.Label
         Me.imlToolBar = New System.Windows.Forms.ImageList(Me.components)
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.grdPlu = New System.Windows.Forms.DataGrid
+        Me.grdPlu = New DataGridVistaVacia
         Me.DataGridTableStyle1 = New System.Windows.Forms.DataGridTableStyle
         Me.DataGridTextBoxColumnNoActiveCell1 = New SelviRo.DataGridTextBoxColumnNoActiveCell
         Me.DataGridTextBoxColumnNoActiveCell2 = New SelviRo.DataGridTextBoxColumnNoActiveCell

@@ -144,7 +144,7 @@ Public Class frmCnr_CatPlus
             ' block below returns it to row 0.
             grdPlu.CurrentRowIndex = (intI - 1)
             grdPlu.UnSelect(grdPlu.CurrentRowIndex)
-            strPlu = davPlu(intI - 1).Item("CnrCat_Plu").ToString.Trim
+            strPlu = davPlu(grdPlu.CurrentRowIndex).Item("CnrCat_Plu").ToString.Trim
             ' The level comes from the trimmed code length: "7" is a super-category, "12" a
             ' category, "123" a subcategory, and any other length, including "1234" or an empty
             ' code, counts as a plu.
@@ -166,7 +166,7 @@ Public Class frmCnr_CatPlus
         mCat = intCat
         mSub = intSub
         mPlu = intPlu
-        If davPlu.Count > 0 Then
+        If grdPlu.CurrentRowIndex <> -1 Then
             grdPlu.CurrentRowIndex = 0
             grdPlu.Select(grdPlu.CurrentRowIndex)
         End If
@@ -175,12 +175,9 @@ Public Class frmCnr_CatPlus
 
     Private Sub Procesa_grid()
         Ejecuta_Proceso()
-        ' Binding again makes Mono's read-only grid rebuild its rows for the new filter.
-        grdPlu.DataSource = Nothing
         grdPlu.DataSource = davPlu
-        ' Counts are recomputed only when the filtered view has rows, which is when .NET's grid has
-        ' a current row; Mono's grid keeps row 0 as current even for an empty view.
-        If davPlu.Count > 0 Then
+        ' Counts are recomputed only when the filtered view has a current row.
+        If grdPlu.CurrentRowIndex <> -1 Then
             Calcular_totales()
             grdPlu.Select(0)
         End If

@@ -15,7 +15,7 @@ Partial Class frmCnr_ConsultaLoc
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents DataGridTableStyle1 As System.Windows.Forms.DataGridTableStyle
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents grdLoc As System.Windows.Forms.DataGrid
+    Friend WithEvents grdLoc As DataGridVistaVacia
     Friend WithEvents imlToolBar As System.Windows.Forms.ImageList
     Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
     Friend WithEvents Insertar As System.Windows.Forms.ToolBarButton
@@ -38,7 +38,7 @@ Partial Class frmCnr_ConsultaLoc
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCnr_ConsultaLoc))
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.grdLoc = New System.Windows.Forms.DataGrid
+        Me.grdLoc = New DataGridVistaVacia
         Me.DataGridTableStyle1 = New System.Windows.Forms.DataGridTableStyle
         Me.Clave = New DataGridTextBoxColumnNoActiveCell
         Me.Localizacion = New DataGridTextBoxColumnNoActiveCell

@@ -21,7 +21,7 @@ Partial Public Class frmCnr_HistVtas
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.dtpFechaIni = New System.Windows.Forms.DateTimePicker()
         Me.dtpFechaFin = New System.Windows.Forms.DateTimePicker()
-        Me.grdCdx = New System.Windows.Forms.DataGrid()
+        Me.grdCdx = New DataGridVistaVacia()
         Me.DataGridTableStyle1 = New System.Windows.Forms.DataGridTableStyle()
         Me.DataGridTextBoxColumn1 = New SelviRo.DataGridTextBoxColumnNoActiveCell()
         Me.DataGridTextBoxColumn2 = New SelviRo.DataGridTextBoxColumnNoActiveCell()
@@ -934,7 +934,7 @@ Partial Public Class frmCnr_HistVtas
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents lblRegistros As System.Windows.Forms.Label
-    Friend WithEvents grdCdx As System.Windows.Forms.DataGrid
+    Friend WithEvents grdCdx As DataGridVistaVacia
     Friend WithEvents DataGridTextBoxColumn1 As SelviRo.DataGridTextBoxColumnNoActiveCell
     Friend WithEvents DataGridTextBoxColumn2 As SelviRo.DataGridTextBoxColumnNoActiveCell
     Friend WithEvents DataGridTextBoxColumn3 As SelviRo.DataGridTextBoxColumnNoActiveCell

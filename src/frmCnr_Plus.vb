@@ -8,7 +8,7 @@ Public Class frmCnr_Plus
     Inherits Form
 
     Friend WithEvents tbaPrincipal As New ToolBar
-    Friend grdPlu As New DataGrid
+    Friend grdPlu As New DataGridVistaVacia
     Friend lblTot As New Label
     Friend lblCan As New Label
     Friend lblImp As New Label

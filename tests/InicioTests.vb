@@ -24,4 +24,35 @@ Public Class InicioTests
         Assert.True(frm.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub Sin_sucursales_abre_resiste_el_foco_en_la_rejilla_y_da_de_alta_la_primera()
+        Dim frm As Form1 = Preparar()
+        Escalar("DELETE FROM CnrLoc")
+        Dim mensajes = EnUI(Sub()
+                                ' Lo que Form1_Load hace tras la licencia; luego se muestra sin su Load.
+                                Llamar(frm, "Exhibe_grid")
+                                Llamar(frm, "Asigna_campos")
+                                Dim clave As Object = GetType(Form).GetField("LoadEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+                                Dim eventos As ComponentModel.EventHandlerList = Llamar(frm, "get_Events")
+                                eventos.RemoveHandler(clave, eventos(clave))
+                                frm.Show()
+                                frm.grdLoc.Focus()
+                                Application.DoEvents()
+                                Assert.Equal(-1, frm.grdLoc.CurrentRowIndex)
+                                AlAbrir = Sub(f)
+                                              Dim alta As frmCnr_AltaLoc = f
+                                              alta.txtClave.Text = "701"
+                                              alta.cstrLoc.Text = "Sucursal Centro"
+                                              alta.cStrUrl.Text = "http://127.0.0.1:8081"
+                                              Llamar(alta, "Proceso_grabar")
+                                              alta.Close()
+                                          End Sub
+                                Llamar(frm, "mnuAltaLoc_Click", Nothing, EventArgs.Empty)
+                                AlAbrir = Nothing
+                                Assert.Equal({"701", "Sucursal Centro"}, {CStr(frm.grdLoc(0, 0)).Trim(), CStr(frm.grdLoc(0, 1)).Trim()})
+                                frm.Close()
+                            End Sub)
+        Assert.Empty(mensajes)
+    End Sub
+
 End Class

@@ -66,6 +66,12 @@ Public Class PantallasTests
     Public Sub Historial_filtra_sucursal_y_fechas_con_totales_y_promedios_e_imprime_los_reportes_6_y_7()
         Preparar()
         Escalar("DELETE FROM CnrCdx")
+        Dim vacio As New frmCnr_HistVtas
+        Assert.Empty(EnUI(Sub()
+                              vacio.Show()
+                              Assert.Equal({"0", "0.00"}, {vacio.lblRegistros.Text, vacio.lblVentas.Text})
+                              vacio.Close()
+                          End Sub))
         Escalar("INSERT INTO CnrCdx VALUES ('401/20261101','401','20261101','1000','160','0','0','10','20','40','80','90','000001','000040'), " &
                 "('401/20261102','401','20261102','3000','480','0','0','30','60','60','120','150','000041','000100'), " &
                 "('401/20261202','401','20261202','500','80','0','0','0','0','10','20','30','000101','000110'), " &
@@ -88,6 +94,11 @@ Public Class PantallasTests
                                               End Sub
                                     Llamar(frm, "tbaPrincipal_ButtonClick", frm.tbaPrincipal, Boton(frm.tbaPrincipal, par(0)))
                                 Next
+                                ' Una clave sin días y luego todas (000): los tres días de noviembre.
+                                frm.txtLoc.Text = "999"
+                                Assert.Equal("0", frm.lblRegistros.Text)
+                                frm.txtLoc.Text = "000"
+                                Assert.Equal({"3", "11,000.00"}, {frm.lblRegistros.Text, frm.lblVentas.Text})
                                 frm.Close()
                             End Sub)
         Assert.Empty(mensajes)
