@@ -124,7 +124,8 @@ Partial Public Class Form1
         cnnBDCnr.ConnectionString = modstrCnnBDCNR
         cnnBDCnr.Open()
         For Each strCampos() As String In Leer_PluToCsv().Values
-            strNumPlu = strCampos(0)
+            ' La clave es el número del PLU, sin ceros a la izquierda, como la guarda Crear_CatPlus.
+            strNumPlu = CStr(Val(strCampos(0)))
             strNomPlu = EliminaComillas(strCampos(1))
             strNcoPlu = strNomPlu
             decPr1Plu = Val(strCampos(2))

@@ -43,23 +43,31 @@ Public Class PantallasTests
     End Sub
 
     <Fact>
-    Public Sub Catalogo_filtra_un_rango_de_plus_cuenta_cada_nivel_e_imprime_el_reporte_3()
-        Preparar()
-        Escalar("DELETE FROM CnrCat")
-        Escalar("INSERT INTO CnrCat VALUES ('1','COMIDA','COM','0','0','0'), ('12','TACOS','TAC','0','0','0'), ('123','PASTOR','PAS','0','0','0'), ('12301','TACO PASTOR','TP','20','22','25'), ('12302','GRINGA','GR','30','33','35'), ('2','BEBIDAS','BEB','0','0','0'), ('20001','REFRESCO','REF','15','15','15')")
+    Public Sub Catalogo_de_una_transferencia_cuenta_cada_nivel_filtra_un_rango_e_imprime_el_reporte_3()
+        Using web As New ServidorWeb(18087)
+            Dim form1 As Form1 = Form1_Listo()
+            Alta_sucursal("102", web.Url, "0")
+            web.Archivos("/Pos/Baks/" & BK(Today.AddDays(-1))) = ZipDelDia()
+            IO.File.Delete(Ruta(mstrPathBak & "\102-" & Today.AddDays(-1).Year & ".zip"))
+            Assert.Empty(EnUI(Sub()
+                                  Seleccionar(form1, "102")
+                                  Llamar(form1, "mnuTraerArch_Click", Nothing, EventArgs.Empty)
+                              End Sub))
+        End Using
+        ' POS-B: supercategorías 1 y 2 y los PLUs 10001, 10002 y 20001.
         Dim frm As New frmCnr_CatPlus
         Dim titulo As String = Nothing
         Dim renglones = Reporte(Sub()
                                     frm.Show()
-                                    Assert.Equal({"7", "2", "1", "1", "3"}, {frm.lblTot.Text, frm.lblSup.Text, frm.lblCat.Text, frm.lblSub.Text, frm.lblPlu.Text})
-                                    frm.ctxtPluIni.Text = "12"
-                                    frm.ctxtPluFin.Text = "12399"
-                                    Assert.Equal({"4", "0", "1", "1", "2"}, {frm.lblTot.Text, frm.lblSup.Text, frm.lblCat.Text, frm.lblSub.Text, frm.lblPlu.Text})
+                                    Assert.Equal({"5", "2", "0", "0", "3"}, {frm.lblTot.Text, frm.lblSup.Text, frm.lblCat.Text, frm.lblSub.Text, frm.lblPlu.Text})
                                     Llamar(frm, "tbaPrincipal_ButtonClick", frm.tbaPrincipal, Boton(frm.tbaPrincipal, 3))
+                                    frm.ctxtPluIni.Text = "2"
+                                    frm.ctxtPluFin.Text = "29999"
+                                    Assert.Equal({"2", "1", "0", "0", "1"}, {frm.lblTot.Text, frm.lblSup.Text, frm.lblCat.Text, frm.lblSub.Text, frm.lblPlu.Text})
                                     frm.Close()
                                 End Sub, titulo)
-        Assert.Equal({"12", "123", "12301", "12302"}, renglones.Select(Function(r) r.Split("|"c)(0)))
-        Assert.Equal("Catálogo de PLUs: 0 supercategorías, 1 categorías, 1 subcategorías, 2 PLUs", titulo)
+        Assert.Equal({"1", "10001", "10002", "2", "20001"}, renglones.Select(Function(r) r.Split("|"c)(0)))
+        Assert.Equal("Catálogo de PLUs: 2 supercategorías, 0 categorías, 0 subcategorías, 3 PLUs", titulo)
     End Sub
 
     <Fact>
