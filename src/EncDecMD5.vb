@@ -1,6 +1,3 @@
-Imports System.Security.Cryptography
-Imports System.Text
-
 ''' <summary>
 ''' Descifra las líneas de ss.dat y de las llaves: TripleDES (ECB) en Base64 con la clave MD5 de
 ''' la frase del sistema.

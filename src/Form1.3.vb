@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 Partial Public Class Form1
 
     Inherits System.Windows.Forms.Form

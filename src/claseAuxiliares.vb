@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' mResolucion es "0" seguido de "1" cuando la pantalla es menor que la ventana principal
 ''' (1000 x 646), y mWidht y mHeight el área de trabajo de la pantalla.

@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Security.Cryptography
-Imports System.Text
-
 ''' <summary>
 ''' Datos de la licencia y del servidor SQL. Autoriza_Licencia acepta la licencia sólo cuando el
 ''' código de la licencia temporal coincide con el de la llave SS y con el que se deriva de la

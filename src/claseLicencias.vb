@@ -1,8 +1,3 @@
-Imports System.Globalization
-Imports System.IO
-Imports System.Net.NetworkInformation
-Imports System.Management
-
 ''' <summary>
 ''' Acepta sólo el formato de fecha dd/MM/yyyy, que es el que leen CDate y Mid en las pantallas.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Acceso al sistema: bolPsw es True sólo cuando la contraseña coincide con la de la tabla CnrPsw
 ''' de BDCnr.

@@ -13,7 +13,7 @@ Public Class frmCnr_AcercaDe
         Me.StartPosition = FormStartPosition.CenterParent
         Me.ClientSize = New Size(340, 150)
         lblInfo.SetBounds(10, 10, 320, 90)
-        lblInfo.Text = "Sistema de comunicación remota" & Chr(13) & "Versión " & My.Application.Info.Version.ToString() & Chr(13) & "Cumbre"
+        lblInfo.Text = "Sistema de comunicación remota" & Chr(13) & "Versión " & GetType(frmCnr_AcercaDe).Assembly.GetName().Version.ToString() & Chr(13) & "Cumbre"
         btnAceptar.SetBounds(130, 110, 80, 28)
         btnAceptar.Text = "Aceptar"
         btnAceptar.DialogResult = DialogResult.OK

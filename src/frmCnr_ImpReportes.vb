@@ -1,6 +1,3 @@
-Imports System.Data.SqlClient
-Imports CrystalDecisions.CrystalReports.Engine
-
 ''' <summary>
 ''' Reportes impresos. El que llama elige el reporte en modRep y deja sus datos en las variables
 ''' compartidas: 1 análisis de la venta del día (modAnalisis), 2 sucursales (modDataView o CnrLoc),

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Cambia la contraseña de acceso: pide la actual y la nueva dos veces.
 ''' </summary>

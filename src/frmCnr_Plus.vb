@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Ventas del día por PLU (CnrPlu, que llenan Crea_plus o Crea_plusPdv), con sus totales; se
 ''' imprime como reporte 4. Hermana de frmCnr_CatPlus.

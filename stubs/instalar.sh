@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Compila las herramientas de la sucursal (stand-ins) y las deja donde Validar_CarpetaTrf las
-# busca: $1 es la carpeta "programfiles". Crea también la carpeta Pos del punto de venta en la
-# raíz de la carpeta de trabajo $2 (Mid(CurDir(), 1, 2) & "\Pos").
+# busca: $1 es la carpeta "programfiles". Copia ahí también SelviRo.exe de la carpeta de trabajo
+# $2, donde Form1_Load lee su versión, y crea la carpeta Pos del punto de venta en la raíz de $2
+# (Mid(CurDir(), 1, 2) & "\Pos").
 set -eo pipefail
 cd "$(dirname "$0")"
 destino="$1/Cumbre/Comunicación Remota/TrfCnr/Transf"
@@ -11,3 +12,4 @@ for t in SNC_Export SUMPOS32 notepad wget; do
 done
 cp SNC_Export/bin/Debug/net48/SNC_Export.exe SUMPOS32/bin/Debug/net48/SUMPOS32.exe notepad/bin/Debug/net48/notepad.exe SNC_Export/POSB_CSV "$destino/"
 cp wget/bin/Debug/net48/wget.exe "$1/Utilerias Sierra/Utilerias de Base de Datos SQL/"
+cp "$2/SelviRo.exe" "$1/Cumbre/Comunicación Remota/SelviRo.Exe"

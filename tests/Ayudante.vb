@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
-Imports SelviRo
-
 ''' <summary>
 ''' Corre el código de las pruebas en un hilo de interfaz propio, cierra los cuadros de mensaje que
 ''' abre el programa anotando su texto, y llama a los métodos privados de las formas.

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports SelviRo
-
 ''' <summary>
 ''' Los diálogos alrededor de la ventana principal, las rejillas, el manual y la cámara.
 ''' </summary>
@@ -11,12 +8,15 @@ Public Class DialogosTests
     End Function
 
     <Fact>
-    Public Sub Splash_se_cierra_solo_y_acerca_de_y_mensaje_de_conexion_abren_y_cierran()
+    Public Sub Splash_se_cierra_solo_acerca_de_da_la_version_instalada_y_mensaje_de_conexion_abre_y_cierra()
         Dim inicio As Date = Now
-        Dim abiertas As New List(Of String)
+        Dim abiertas As New List(Of String), acerca As String = Nothing
         AlAbrir = Sub(f)
                       abiertas.Add(f.GetType().Name)
-                      If TypeOf f Is frmCnr_AcercaDe Then CType(f.AcceptButton, Button).PerformClick()
+                      If TypeOf f Is frmCnr_AcercaDe Then
+                          acerca = f.Controls.OfType(Of Label)().First().Text
+                          CType(f.AcceptButton, Button).PerformClick()
+                      End If
                   End Sub
         EnUI(Sub()
                  Call New frmCnr_Splash().ShowDialog()
@@ -29,6 +29,10 @@ Public Class DialogosTests
                  Assert.True(msg.IsDisposed)
              End Sub)
         Assert.Equal({"frmCnr_Splash", "frmCnr_AcercaDe"}, abiertas)
+        ' La versión que Form1_Load pone en lblVer, de la copia instalada en "programfiles".
+        Dim instalada As String = Diagnostics.FileVersionInfo.GetVersionInfo(Environment.GetEnvironmentVariable("programfiles") & "\Cumbre\Comunicación Remota\SelviRo.Exe").FileVersion
+        Assert.Equal("1.1.1.10501", instalada)
+        Assert.Contains("Versión " & instalada, acerca)
     End Sub
 
     Private Shared Function Acceso(ByVal strPsw As String) As List(Of String)

@@ -1,5 +1,3 @@
-Imports SelviRo
-
 ''' <summary>
 ''' El inicio sin ss.dat ni llave: el programa rechaza con su propio mensaje, muestra frmCnr_Fin
 ''' y se cierra.

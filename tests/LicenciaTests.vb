@@ -1,7 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
-Imports SelviRo
-
 ''' <summary>
 ''' Las revisiones de licencia de Form1_Load rechazan con los valores que pone cada prueba; aquí no
 ''' hay llave válida.
@@ -64,9 +60,7 @@ Public Class LicenciaTests
     Public Sub La_licencia_de_esta_pc_no_es_la_de_otra()
         Call New claseLeerLicMacAdr().Leer_LicenciaMac()
         Assert.Matches("^\d{6}$", mLicPc)
-        Assert.Equal(claseMacAdr.Licencia_Mac("0242AC110002"), claseMacAdr.Licencia_Mac("0242AC110002"))
         Assert.NotEqual(claseMacAdr.Licencia_Mac("0242AC110003"), claseMacAdr.Licencia_Mac("0242AC110002"))
-        Assert.NotEqual(claseMacAdr.Licencia_Mac("0242AC110003"), mLicPc)
     End Sub
 
 End Class

@@ -1,5 +1,3 @@
-Imports SelviRo
-
 ''' <summary>
 ''' Las pantallas de datos (ventas por PLU, catálogo, historial, traer por fechas) y los siete
 ''' reportes impresos, abiertos desde quien los llama.

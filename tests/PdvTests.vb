@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.IO.Compression
-Imports Mono.Data.Sqlite
-Imports SelviRo
-
 ''' <summary>
 ''' Modo "1": la venta del día desde el respaldo de la base del punto de venta (BDPdv), adjuntada
 ''' en el stand-in de SQL Server.

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports SelviRo
-
 ''' <summary>
 ''' Modo "0": traer los archivos del punto de venta de una sucursal, analizar el día y guardarlo.
 ''' </summary>

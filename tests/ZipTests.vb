@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.IO.Compression
-Imports SelviRo
-
 ''' <summary>
 ''' El archivo anual de cada sucursal (Baks\NNN-aaaa.zip) a través del stand-in de ZipForge.
 ''' </summary>

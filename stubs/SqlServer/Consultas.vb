@@ -1,8 +1,4 @@
 ' Parte SQL del stand-in: traduce el T-SQL que manda el programa a SQLite y arma los resultados con tipos de SQL Server.
-Imports System.Globalization
-Imports System.IO
-Imports System.Text.RegularExpressions
-Imports Mono.Data.Sqlite
 
 Public Module Consultas
 

@@ -3,11 +3,6 @@
 '
 ' Uso: mono SqlServer.exe PUERTO CARPETA [BASE=esquema.sql ...]
 '   Cada BASE que aún no existe en CARPETA se crea con su esquema.
-Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Text
-Imports System.Threading
 
 Module Servidor
 

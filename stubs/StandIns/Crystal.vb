@@ -1,7 +1,5 @@
 ' Stand-in de Crystal Reports: un documento de reporte que toma sus datos y su título, y un visor
 ' que lo muestra como tabla bajo el título. Sólo los miembros que llama frmCnr_ImpReportes.
-Imports System.Data
-Imports System.Windows.Forms
 
 Namespace CrystalDecisions.CrystalReports.Engine
 

@@ -1,7 +1,5 @@
 ' Stand-in del componente ZipForge: archivos zip reales con System.IO.Compression, sólo con los
 ' miembros que llama Form1.
-Imports System.IO
-Imports System.IO.Compression
 
 Namespace ComponentAce.Compression.ZipForge
 

@@ -1,7 +1,6 @@
 ' Stand-in de notepad.exe: muestra un archivo de texto en una ventana, sólo para leerlo.
 '
 ' Uso: notepad archivo
-Imports System.Windows.Forms
 
 Module notepad
 
