@@ -12,24 +12,42 @@ Public Module Ayudante
     ''' <summary>Los mensajes de la llamada a EnUI en curso.</summary>
     Public Mensajes As List(Of String)
 
+    ''' <summary>
+    ''' El hilo de interfaz de todas las pruebas, como el programa tiene uno: una forma creada en
+    ''' una llamada recibe en la siguiente lo que otro hilo le manda con Invoke.
+    ''' </summary>
+    Private ReadOnly cola As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private hiloUI As Thread
+
     Public Function EnUI(ByVal accion As Action) As List(Of String)
         Dim mensajes As New List(Of String)
         Ayudante.Mensajes = mensajes
         Dim errorUI As Exception = Nothing
-        Dim hilo As New Thread(Sub()
-                                   Dim tmr As New System.Windows.Forms.Timer With {.Interval = 150}
-                                   AddHandler tmr.Tick, Sub() Atender(mensajes)
-                                   tmr.Start()
-                                   Try
-                                       accion()
-                                   Catch ex As Exception
-                                       errorUI = ex
-                                   End Try
-                                   tmr.Stop()
-                               End Sub)
-        hilo.SetApartmentState(ApartmentState.STA)
-        hilo.Start()
-        If Not hilo.Join(120000) Then Throw New TimeoutException(String.Join(" | ", mensajes))
+        If hiloUI Is Nothing Then
+            hiloUI = New Thread(Sub()
+                                    For Each trabajo As Action In cola.GetConsumingEnumerable()
+                                        trabajo()
+                                    Next
+                                End Sub) With {.IsBackground = True}
+            hiloUI.SetApartmentState(ApartmentState.STA)
+            hiloUI.Start()
+        End If
+        Dim listo As New ManualResetEventSlim
+        Dim cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
+        cola.Add(Sub()
+                     Thread.CurrentThread.CurrentCulture = cultura
+                     Dim tmr As New System.Windows.Forms.Timer With {.Interval = 150}
+                     AddHandler tmr.Tick, Sub() Atender(mensajes)
+                     tmr.Start()
+                     Try
+                         accion()
+                     Catch ex As Exception
+                         errorUI = ex
+                     End Try
+                     tmr.Stop()
+                     listo.Set()
+                 End Sub)
+        If Not listo.Wait(120000) Then Throw New TimeoutException(String.Join(" | ", mensajes))
         AlAbrir = Nothing
         If errorUI IsNot Nothing Then Throw New Exception(errorUI.Message & " | " & String.Join(" | ", mensajes), errorUI)
         Return mensajes
