@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Compila el programa, los stand-ins y las pruebas; arranca el stand-in de SQL Server con el
-# esquema de BDCnr y corre las pruebas bajo Mono en Xvfb.
+# esquema de BDCnr (y otra copia, BDVer, para la prueba de versión) y corre las pruebas bajo Mono
+# en Xvfb.
 set -eo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
@@ -12,7 +13,7 @@ dotnet build tests/SelviRo.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 datos=$(mktemp -d)
 export programfiles="$datos/ProgramFiles"
 bash stubs/instalar.sh "$programfiles" "$PWD/tests/bin/Debug/net48"
-mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 1433 "$datos" BDCnr=src/BDCnr.sql & SPID=$!
+mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 1433 "$datos" BDCnr=src/BDCnr.sql BDVer=src/BDCnr.sql & SPID=$!
 Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 & XPID=$!
 trap 'kill $XPID $SPID 2>/dev/null; rm -rf "$datos"' EXIT
 sleep 2

@@ -321,7 +321,12 @@ Partial Public Class Form1
         PBar1.PerformStep()
         Separar_BDPdv()
         PBar1.PerformStep()
-        Adjuntar_BD()
+        ' Without the attached database the load steps below would clear CnrPlu and CnrCat.
+        If Adjuntar_BD() = False Then
+            PBar1.Visible = False
+            Cursor.Current = Cursors.Default
+            Exit Sub
+        End If
         PBar1.PerformStep()
 
         Actualiza_fecha()

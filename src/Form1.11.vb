@@ -68,7 +68,7 @@ Partial Public Class Form1
         strCnnBDm = "Data Source=" & modSvrSql & _
          ";User ID=sa;Password=" & modPswSql & ";Initial Catalog=master"
     End Sub
-    Private Sub Adjuntar_BD()
+    Private Function Adjuntar_BD() As Boolean
         PBar1.PerformStep()
         cnnBD.ConnectionString = strCnnBDm
         Try
@@ -76,14 +76,16 @@ Partial Public Class Form1
             cmdDatos.Connection = cnnBD
             cmdDatos.CommandText = strConecBd
             cmdDatos.ExecuteNonQuery()
+            Adjuntar_BD = True
         Catch excAdj As Exception
+            MessageBox.Show(excAdj.Message)
         Finally
             cmdDatos.Dispose()
         End Try
         cmdDatos.Dispose()
         cnnBD.Close()
         cnnBD.Dispose()
-    End Sub
+    End Function
     Private Sub Separar_BDPdv()
         PBar1.PerformStep()
         cnnBD.ConnectionString = strCnnBDm
@@ -218,6 +220,8 @@ Partial Public Class Form1
         Catch excPlugr As Exception
             strmsgLog = "" & excPlugr.Message.ToString
             Call Grabar_ErrLog()
+            ' The callers then read no rows instead of the previous query's.
+            davPlu = New DataView
         Finally
             dapPlu.Dispose()
             dasPlu.Dispose()
@@ -323,6 +327,9 @@ Partial Public Class Form1
                 ZipForge1.AddFiles(strBKaaaammdd)
             End If
         Catch excBdPdv As Exception
+            ' A failed archive is shown, and the day's file is not deleted here.
+            MessageBox.Show(excBdPdv.Message)
+            Exit Sub
         Finally
             ZipForge1.CloseArchive()
         End Try

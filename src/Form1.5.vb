@@ -340,6 +340,9 @@ Partial Public Class Form1
 
     Private Sub mnuTraerTodasLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTraerTodasLoc.Click
         Dim ThreadTraerTodasLocs As System.Threading.Thread
+        ' The form takes no input until Traer_Locs ends, so nothing else runs or starts it again
+        ' meanwhile.
+        Me.Enabled = False
         lblMsgTraer.Visible = True
         lblMsgLoc.Visible = True
         lblMsgAva.Visible = True
@@ -435,11 +438,14 @@ Partial Public Class Form1
                 intKont = 0
                 For intI = 0 To intTotReg - 1
                     intJ = intJ + 1
-                    PBar1.PerformStep()
-                    grdLoc.CurrentRowIndex = intI
-                    Asigna_campos()
-                    lblMsgLoc.Text = strClave & " " & strNombre
-                    lblMsgAva.Text = Format(CDbl(intJ) / CDbl(intMax), "##0.0%").ToString
+                    ' The grid, labels and progress bar change on the form's own thread.
+                    Me.Invoke(New MethodInvoker(Sub()
+                                                    PBar1.PerformStep()
+                                                    grdLoc.CurrentRowIndex = intI
+                                                    Asigna_campos()
+                                                    lblMsgLoc.Text = strClave & " " & strNombre
+                                                    lblMsgAva.Text = Format(CDbl(intJ) / CDbl(intMax), "##0.0%").ToString
+                                                End Sub))
                     Borrar_archivos()
                     Descompacta_Bkmmddaaaa()
                     If bolErrTransf = True Then
@@ -456,10 +462,13 @@ Partial Public Class Form1
         Else
             MessageBox.Show("No existen sucursales URL", "Comunicación remota", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
-        PBar1.Visible = False
-        lblMsgTraer.Visible = False
-        lblMsgLoc.Visible = False
-        lblMsgAva.Visible = False
+        Me.Invoke(New MethodInvoker(Sub()
+                                        PBar1.Visible = False
+                                        lblMsgTraer.Visible = False
+                                        lblMsgLoc.Visible = False
+                                        lblMsgAva.Visible = False
+                                        Me.Enabled = True
+                                    End Sub))
         If bolErrorLoc = False Then
             MessageBox.Show("Fueron transferidas " & intKont & " de " & intMax & " sucursales.", "Fin de transferencia...", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

@@ -247,9 +247,11 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-
+            ' The day's file is kept when it could not be archived.
+            MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
-            ' CloseArchive runs even when opening failed, and all zip errors are silently ignored.
+            ' CloseArchive runs even when opening failed.
             ZipForge1.CloseArchive()
         End Try
 

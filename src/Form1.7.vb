@@ -15,8 +15,7 @@ Partial Public Class Form1
         Lee_cdx()
         If bolExisteRegistro Then
             Try
-                ' Redondear runs only on the update path; the insert path stores the values
-                ' unrounded.
+                ' Both paths round the values with Redondear before they are stored.
                 Redondear()
                 ' strFolioDe and strFolioA must not be Nothing, or ToString throws and the catch
                 ' below only shows the message.
@@ -53,6 +52,7 @@ Partial Public Class Form1
                 ' The INSERT lists no columns, so the values must follow the table's column order:
                 ' key-date, key, date, sales, tax, open, payment slot 4, cancellations, tips,
                 ' accounts, customers, PLUs, first folio, last folio.
+                Redondear()
                 strCdx = "INSERT INTO CnrCdx VALUES (" &
                          PreparaStr(strClaveFecha) & "," &
                          PreparaStr(strClave) & "," &
@@ -84,16 +84,16 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' bolExisteRegistro is reset only after the connection opens. If Open fails, the flag keeps
-    ''' its previous value.
+    ''' bolExisteRegistro is reset before the connection opens, so a failed lookup never keeps the
+    ''' previous day's value.
     ''' </summary>
     Private Sub Lee_cdx()
 
+        bolExisteRegistro = False
         Try
             cnnBDCnr.ConnectionString = modstrCnnBDCNR
             cnnBDCnr.Open()
 
-            bolExisteRegistro = False
             strCdx = "SELECT * FROM CnrCdx WHERE CnrCdx_ClaveFecha = " & PreparaStr(strClaveFecha)
             cmdDatos = New SqlCommand(strCdx, cnnBDCnr)
             darLeerTem = cmdDatos.ExecuteReader

@@ -257,7 +257,7 @@ Partial Public Class Form1
                     Else
                         ctrlPHora(intI).Text = Format(dblTotalHor(intI) / dblTotal, "##0.0%")
                     End If
-                    If intI = 24 Then
+                    If intI = 24 And dblTotalHor(0) <> 0 Then
                         ctrlVtaHora(intI).Text = Format(dblTotalHor(0), "#,##0.00") ' Suma customers
                         ctrlPHora(intI).Text = Format(dblTotalHor(0) / dblTotal, "##0.0%")
                     End If
@@ -652,6 +652,8 @@ Partial Public Class Form1
         Finally
             FileClose(1)
         End Try
+        ' Calcular_venta counts the export's lines from 0 to skip its first line.
+        intLinea = 0
     End Sub
 #End Region
 

@@ -11,6 +11,8 @@ Partial Public Class Form1
 
 #Region "Variables Globales"
 
+    Private bolVersionVacia As Boolean
+
 #End Region
 
 #Region " FUNCIONES PROPIAS "
@@ -87,9 +89,13 @@ Partial Public Class Form1
         ' fourth corner is dropped after it has served in the min search.
         ReDim Preserve corners(2)
         gr.DrawImage(old_bm, corners)
+        gr.Dispose()
+        old_bm.Dispose()
 
-        ' Display the result.
+        ' Display the result, releasing the previous frame.
+        Dim old_image As Image = PicLogo.Image
         PicLogo.Image = new_bm
+        If Not old_image Is Nothing Then old_image.Dispose()
 
         ' Stops after a full turn and waits for Timer2 to start the next one.
         If intIr > 360 Then
@@ -122,8 +128,8 @@ Partial Public Class Form1
 
         If Not bolError Then
             ' Each character of the vector marks one upgrade step; "1" means the step has been
-            ' applied. The flag is written only after that step's statements have run, so an
-            ' interrupted run repeats the step.
+            ' applied. The flag is written only after all of that step's statements have run, so
+            ' an interrupted or failed step is repeated.
             If Mid(strVector, 2, 1) <> "1" Then
                 strVersion = "ALTER TABLE CnrCat ALTER COLUMN CnrCat_Nom char(150)"
                 Actualiza_BDCnr()
@@ -169,6 +175,10 @@ Partial Public Class Form1
 
     Private Sub Actualiza_BDCnr()
 
+        ' After a failed statement the rest of the step, and the flag that marks it applied, are
+        ' skipped until Leer_TablaVersion reads the vector again.
+        If bolError Then Exit Sub
+
         Try
             ' Set again on every call, because the same connection object was closed and disposed
             ' by the previous call.
@@ -177,7 +187,6 @@ Partial Public Class Form1
             cmdVersion = New SqlCommand(strVersion, cnnBDCnr)
             dapVersion.InsertCommand = New SqlCommand(strVersion, cnnBDCnr)
             cmdVersion.ExecuteNonQuery()
-            ' bolError reflects only this statement; a later call overwrites it.
             bolError = False
         Catch ex As Exception
             bolError = True
@@ -195,9 +204,9 @@ Partial Public Class Form1
 
         Leer_TablaVersion()
         ' bolError is set both when the table is missing and when it has no rows; both cases are
-        ' handled as a first run.
+        ' handled as a first run, and only a missing table is created.
         If bolError Then
-            Crear_TablaVersion()
+            If bolVersionVacia Then bolError = False Else Crear_TablaVersion()
             If Not bolError Then
                 Crear_VectorVersion()
                 Agrega_ColumnaVideoCamara()
@@ -214,6 +223,7 @@ Partial Public Class Form1
             strVersion = "SELECT * FROM CnrVersion"
             cmdVersion = New SqlCommand(strVersion, cnnBDCnr)
             darVersion = cmdVersion.ExecuteReader
+            bolVersionVacia = Not darVersion.HasRows
 
             If darVersion.HasRows Then
                 If darVersion.Read Then

@@ -77,8 +77,9 @@ Public Class frmCnr_AltaLoc
     End Sub
     Private Sub txtClave_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtClave.KeyDown
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
-            ' Left-pads the key with zeros to three digits, so "7" becomes "007". An empty box
-            ' becomes "000", which passes Valida_clave.
+            ' An empty box stays at the key with the required-field mark.
+            If Valida_clave() = False Then Exit Sub
+            ' Left-pads the key with zeros to three digits, so "7" becomes "007".
             txtClave.Text = StrDup(3 - Len(txtClave.Text.Trim), "0") & txtClave.Text.Trim
             Proceso_clave()
             txtClave.Enabled = False

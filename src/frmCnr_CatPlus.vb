@@ -176,9 +176,9 @@ Public Class frmCnr_CatPlus
     Private Sub Procesa_grid()
         Ejecuta_Proceso()
         grdPlu.DataSource = davPlu
-        ' Counts are recomputed only when the filtered view has a current row.
+        ' Counts are recomputed for every range, and an empty view gives zeros.
+        Calcular_totales()
         If grdPlu.CurrentRowIndex <> -1 Then
-            Calcular_totales()
             grdPlu.Select(0)
         End If
 

@@ -61,7 +61,8 @@ Public Class frmCnr_ConsultaLoc
 
     Private Sub grdLoc_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdLoc.DoubleClick
 
-        If grdLoc.CurrentRowIndex = -1 Then
+        ' A double-click on a column header only sorts.
+        If grdLoc.CurrentRowIndex = -1 Or grdLoc.HitTest(grdLoc.PointToClient(Cursor.Position)).Type = DataGrid.HitTestType.ColumnHeader Then
             Exit Sub
         End If
 
@@ -95,6 +96,7 @@ Public Class frmCnr_ConsultaLoc
 
                     frmImp.ShowDialog()
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub

@@ -341,7 +341,7 @@ Partial Public Class frmCnr_HistVtas
             lblPropinaPo.Text = Format(dblTot(6) / dblTot(1), "##0.00%").ToString
             If dblTot(7) <> 0 Then
                 ' This is sales per account, e.g. 1000 over 40 accounts gives 25.00. Each divisor
-                ' is checked separately so a zero count leaves its label unchanged.
+                ' is checked separately so a zero count leaves its label blank.
                 lblCuentasCo.Text = Format(dblTot(1) / dblTot(7), "#,##0.00").ToString
             End If
             If dblTot(8) <> 0 Then
@@ -364,6 +364,23 @@ Partial Public Class frmCnr_HistVtas
         lblCuentas.Text = ""
         lblClientes.Text = ""
         lblPlus.Text = ""
+        lblVentasP.Text = ""
+        lblIvaP.Text = ""
+        lblAbiertoP.Text = ""
+        lblCortesiasP.Text = ""
+        lblCancelacionesP.Text = ""
+        lblPropinaP.Text = ""
+        lblCuentasP.Text = ""
+        lblClientesP.Text = ""
+        lblPlusP.Text = ""
+        lblIvaPo.Text = ""
+        lblAbiertoPo.Text = ""
+        lblCortesiasPo.Text = ""
+        lblCancelacionesPo.Text = ""
+        lblPropinaPo.Text = ""
+        lblCuentasCo.Text = ""
+        lblClientesCo.Text = ""
+        lblPlusCo.Text = ""
     End Sub
     Private Sub Tool_tips()
         'Asigna descripción a los tool tips

@@ -48,6 +48,10 @@ Public Class InicioTests
                                 Llamar(frm, "mnuAltaLoc_Click", Nothing, EventArgs.Empty)
                                 AlAbrir = Nothing
                                 Assert.Equal({"701", "Sucursal Centro"}, {CStr(frm.grdLoc(0, 0)).Trim(), CStr(frm.grdLoc(0, 1)).Trim()})
+                                ' Cada tic del logo suelta el cuadro que reemplaza.
+                                Dim cuadro As Drawing.Image = frm.PicLogo.Image
+                                Llamar(frm, "Timer1_Tick", Nothing, EventArgs.Empty)
+                                Assert.Throws(Of ArgumentException)(Function() cuadro.Width)
                                 frm.Close()
                             End Sub)
         Assert.Empty(mensajes)

@@ -62,6 +62,9 @@ Public Class PantallasTests
                                     frm.ctxtPluIni.Text = "2"
                                     frm.ctxtPluFin.Text = "29999"
                                     Assert.Equal({"2", "1", "0", "0", "1"}, {frm.lblTot.Text, frm.lblSup.Text, frm.lblCat.Text, frm.lblSub.Text, frm.lblPlu.Text})
+                                    ' Un rango sin PLUs cuenta ceros.
+                                    frm.ctxtPluIni.Text = "30000"
+                                    Assert.Equal({"0", "0", "0", "0", "0"}, {frm.lblTot.Text, frm.lblSup.Text, frm.lblCat.Text, frm.lblSub.Text, frm.lblPlu.Text})
                                     frm.Close()
                                 End Sub, titulo)
         Assert.Equal({"1", "10001", "10002", "2", "20001"}, renglones.Select(Function(r) r.Split("|"c)(0)))
@@ -102,7 +105,7 @@ Public Class PantallasTests
                                 Next
                                 ' Una clave sin días y luego todas (000): los tres días de noviembre.
                                 frm.txtLoc.Text = "999"
-                                Assert.Equal("0", frm.lblRegistros.Text)
+                                Assert.Equal({"0", "", "", ""}, {frm.lblRegistros.Text, frm.lblVentasP.Text, frm.lblIvaPo.Text, frm.lblCuentasCo.Text})
                                 frm.txtLoc.Text = "000"
                                 Assert.Equal({"3", "11,000.00"}, {frm.lblRegistros.Text, frm.lblVentas.Text})
                                 frm.Close()
@@ -127,6 +130,13 @@ Public Class PantallasTests
         Dim consulta As New frmCnr_ConsultaLoc
         Dim desdeConsulta = Reporte(Sub()
                                         consulta.Show()
+                                        ' Doble click en un encabezado: ordena y no elige la sucursal.
+                                        Dim x As Integer = consulta.grdLoc.Width \ 2
+                                        Dim y As Integer = Enumerable.Range(0, 80).First(Function(i) consulta.grdLoc.HitTest(x, i).Type = DataGrid.HitTestType.ColumnHeader)
+                                        Cursor.Position = consulta.grdLoc.PointToScreen(New Drawing.Point(x, y))
+                                        Llamar(consulta, "grdLoc_DoubleClick", consulta.grdLoc, EventArgs.Empty)
+                                        Assert.Equal("", modClave)
+                                        Assert.True(consulta.Visible)
                                         Llamar(consulta, "tbaPrincipal_ButtonClick", Nothing, Boton(consulta.tbaPrincipal, 3))
                                         consulta.Close()
                                     End Sub)

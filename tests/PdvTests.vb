@@ -7,9 +7,9 @@ Public Class PdvTests
     ''' <summary>
     ''' Respaldo BK&lt;aaaaMMdd&gt;.zip con BDPdv\BDPdv&lt;aaaaMMdd&gt;_Data.MDF (una base SQLite, el
     ''' formato del stand-in) y su _Log.LDF: dos grupos, dos localidades y horas, un renglón
-    ''' cancelado, pagos 91 y 92, propina y folios.
+    ''' cancelado, pagos 91 y 92, propina y folios. Sin la vista vwPlu o sin el .MDF si se pide.
     ''' </summary>
-    Private Function Respaldo(ByVal fecha As Date) As Byte()
+    Private Function Respaldo(ByVal fecha As Date, Optional ByVal vwPlu As Boolean = True, Optional ByVal conDatos As Boolean = True) As Byte()
         Dim strNombre As String = "BDPdv" & fecha.ToString("yyyyMMdd")
         Dim strBase As String = Path.GetTempFileName()
         Using cnn As New SqliteConnection("Data Source=" & strBase)
@@ -23,7 +23,7 @@ Public Class PdvTests
                 "INSERT INTO PdvPag VALUES (1,'91',85), (2,'92',90);" &
                 "CREATE TABLE PdvCta (PdvCta_Cta int, PdvCta_Per int, PdvCta_Cam float, PdvCta_Pro float, PdvCta_Fol char(8));" &
                 "INSERT INTO PdvCta VALUES (1,2,0,5,'000101'), (2,1,0,0,'000102');" &
-                "CREATE VIEW vwPlu AS SELECT PdvPlu_Cve AS aCve, PdvPlu_NomL AS aNomL, PdvPlu_NomC AS aNomC, PdvPlu_Pre1 AS aPre1, PdvPlu_Pre2 AS aPre2, PdvPlu_Pre3 AS aPre3, PdvPlu_Mod AS aMod FROM PdvPlu;" &
+                If(vwPlu, "CREATE VIEW vwPlu AS SELECT PdvPlu_Cve AS aCve, PdvPlu_NomL AS aNomL, PdvPlu_NomC AS aNomC, PdvPlu_Pre1 AS aPre1, PdvPlu_Pre2 AS aPre2, PdvPlu_Pre3 AS aPre3, PdvPlu_Mod AS aMod FROM PdvPlu;", "") &
                 "CREATE VIEW vwPag AS SELECT PdvPag_Plu AS aPlu, PdvPag_Imp AS aImp FROM PdvPag;" &
                 "CREATE VIEW vwCta AS SELECT PdvCta_Cta AS aCta, PdvCta_Per AS aPer, PdvCta_Cam AS aCam, PdvCta_Pro AS aPro, PdvCta_Fol AS aFoltxt FROM PdvCta;" &
                 "CREATE VIEW vwCdx AS SELECT PdvCdx_Sub AS aSub, PdvCdx_Vod AS aVod, PdvCdx_Can AS aCan FROM PdvCdx"
@@ -31,7 +31,7 @@ Public Class PdvTests
         End Using
         Dim ms As New MemoryStream
         Using zip As New ZipArchive(ms, ZipArchiveMode.Create, True)
-            zip.CreateEntryFromFile(strBase, "BDPdv/" & strNombre & "_Data.MDF")
+            If conDatos Then zip.CreateEntryFromFile(strBase, "BDPdv/" & strNombre & "_Data.MDF")
             zip.CreateEntry("BDPdv/" & strNombre & "_Log.LDF")
         End Using
         File.Delete(strBase)
@@ -95,6 +95,49 @@ Public Class PdvTests
             Assert.Equal("0", mTip)
             Assert.Equal("0", CStr(Escalar("SELECT CnrTem_Tip FROM CnrTem")).Trim())
             Assert.Equal("Ent efectivo", frm.Label47.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Transferencia_Pdv_avisa_lo_que_falla_sin_borrar_lo_guardado()
+        Using web As New ServidorWeb(18088)
+            Dim frm As Form1 = Form1_Listo()
+            Alta_sucursal("302", web.Url, "1")
+            Escalar("DELETE FROM CnrPlu")
+            Escalar("INSERT INTO CnrPlu VALUES ('10001','TACOS','TACOS','3','150')")
+            Dim catalogo As Integer = CInt(Escalar("SELECT COUNT(*) FROM CnrCat"))
+            ' Un respaldo sin el .MDF: el programa dice por qué no se adjunta y no borra CnrPlu ni CnrCat.
+            Dim dia As Date = Today.AddDays(-6)
+            web.Archivos("/SierraBDBak/Pdv/" & dia.Year & "/BK" & dia.ToString("yyyyMMdd") & ".zip") = Respaldo(dia, conDatos:=False)
+            File.Delete(Ruta(mstrPathBak & "\302-" & dia.Year & ".zip"))
+            Dim mensajes = EnUI(Sub()
+                                    frm.dtpFecha.Value = dia
+                                    Seleccionar(frm, "302")
+                                    Llamar(frm, "grdLoc_Click", Nothing, EventArgs.Empty)
+                                    Llamar(frm, "Proc_traerArchivosPdv")
+                                End Sub)
+            Assert.Single(mensajes)
+            Assert.StartsWith("No existe", mensajes(0))
+            Assert.Equal(1, CInt(Escalar("SELECT COUNT(*) FROM CnrPlu")))
+            Assert.Equal(catalogo, CInt(Escalar("SELECT COUNT(*) FROM CnrCat")))
+
+            ' Una base sin vwPlu y un archivo anual dañado: el día se calcula con un catálogo vacío,
+            ' y el error del archivo anual se muestra; el archivo queda como estaba.
+            dia = Today.AddDays(-7)
+            web.Archivos("/SierraBDBak/Pdv/" & dia.Year & "/BK" & dia.ToString("yyyyMMdd") & ".zip") = Respaldo(dia, vwPlu:=False)
+            Dim anual As String = Ruta(mstrPathBak & "\302-" & dia.Year & ".zip")
+            File.WriteAllText(anual, "dañado")
+            mensajes = EnUI(Sub()
+                                frm.dtpFecha.Value = dia
+                                Llamar(frm, "Asigna_campos")
+                                Llamar(frm, "Proc_traerArchivosPdv")
+                            End Sub)
+            Assert.Single(mensajes)
+            Assert.Equal("175.00", frm.lblVentaTotal.Text)
+            Assert.Equal(0, CInt(Escalar("SELECT COUNT(*) FROM CnrCat")))
+            Assert.Equal("dañado", File.ReadAllText(anual))
+            File.Delete(anual)
+            EnUI(Sub() frm.chkPdv.Checked = False)
         End Using
     End Sub
 

@@ -90,6 +90,11 @@ Public Class VentaTests
             Dim rpt As String = File.ReadAllText(Ruta(mstrPathTrf & "\SUMPOS.RPT"))
             Assert.Matches("10001  TACOS\s+2\.00\s+200\.00", rpt)
             Assert.Matches("TOTAL VENTA\s+400\.00", rpt)
+
+            ' Una venta a la hora 00 cuenta en el renglón de las 24.
+            File.AppendAllText(Ruta(mstrPathTrf & "\ORDER1.QUE"), Detalle("00", "1", "10002", "30.00", "1") & vbCrLf)
+            EnUI(Sub() Llamar(frm, "Proc_calcularVenta"))
+            Assert.Equal({"430.00", "30.00", "7.0%"}, {frm.lblVentaTotal.Text, frm.lblHor24.Text, frm.lblPHor24.Text})
         End Using
     End Sub
 
@@ -110,7 +115,10 @@ Public Class VentaTests
                                     frm.dtpFecha.Value = dia
                                     Llamar(frm, "Exhibe_grid")
                                     Llamar(frm, "mnuTraerTodasLoc_Click", Nothing, EventArgs.Empty)
+                                    ' Mientras trae, la forma no acepta otra orden.
+                                    Assert.False(frm.Enabled)
                                     Esperar(Function() Ayudante.Mensajes.Count > 0)
+                                    Assert.True(frm.Enabled)
                                 End Sub)
             Assert.Equal({"Fueron transferidas 2 de 3 sucursales."}, mensajes)
             Assert.Equal({BK(dia)}, Entradas(mstrPathBak & "\201-" & dia.Year & ".zip"))
