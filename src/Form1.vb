@@ -28,29 +28,16 @@ Partial Public Class Form1
     Private cnnBDPdv As SqlConnection
     Private cnnBDSum As SqlConnection
 
-    ''' <summary>
-    ''' SqlClient.SqlConnection resolves through Imports System.Data to the same type as the
-    ''' SqlConnection fields above.
-    ''' </summary>
     Private cnnBD As SqlClient.SqlConnection
     'Arreglos
     'Plus
 
     Dim cmdPlu As SqlCommand
 
-    ''' <summary>
-    ''' A SqlDataReader holds its connection until it is closed. Unless the connection string
-    ''' enables MultipleActiveResultSets, any other command run on that same connection fails while
-    ''' this reader is open.
-    ''' </summary>
     Dim darPlu As SqlDataReader
 
     Dim dasPlu As DataSet
 
-    ''' <summary>
-    ''' A DataView filters and sorts the rows of its table in place, and changes made to that table
-    ''' show up through the view.
-    ''' </summary>
     Dim davPlu As DataView
 
     Dim datPlu As DataTable
@@ -58,10 +45,6 @@ Partial Public Class Form1
     ' Cnr
     Dim cmdCnr As SqlCommand
 
-    ''' <summary>
-    ''' Dim at class level declares a Private field, so these fields are just as hidden from other
-    ''' types as the ones declared Private.
-    ''' </summary>
     Dim darCnr As SqlDataReader
 
     Dim dasCnr As DataSet
@@ -161,11 +144,6 @@ Partial Public Class Form1
 
     Dim strDatos As String
 
-    ''' <summary>
-    ''' VB.NET checks Integer arithmetic for overflow by default. A count passing 2,147,483,647
-    ''' raises OverflowException rather than wrapping, unless that check is turned off in the
-    ''' project settings.
-    ''' </summary>
     Dim intTotReg As Integer
 
     Private strClaveTem As String
@@ -185,10 +163,6 @@ Partial Public Class Form1
     Private strVector As String
     Private strVectorZero As String
 
-    ''' <summary>
-    ''' In VB.NET the As clause covers every name in the list, so intVer and intKont are both
-    ''' Integer. The same holds for each comma-separated list of fields in this class.
-    ''' </summary>
     Private intVer, intKont As Integer
 
     Private bolAutorizaLicencia As Boolean
@@ -200,29 +174,15 @@ Partial Public Class Form1
 
     ' Grid Locales
     Dim intRenglon, intCol, intColAnt, intI, intK As Integer
-    ''' <summary>
-    ''' String fields start as Nothing. The VB = operator treats Nothing and "" as equal, but
-    ''' calling a String method such as Trim on a field still holding Nothing throws
-    ''' NullReferenceException.
-    ''' </summary>
     Private strSort, strColSort, strMensaje, strClave, strClaveFecha, strNombre, strUrl, strUrlVideo As String
     Private strLoc, strTem, strCdx, strPlu, strCat, strSistema As String
 
     ' Contabilidad
     Private intSel As Integer
-    ''' <summary>
-    ''' These arrays are declared without bounds, so they are Nothing until ReDim or an assignment
-    ''' sizes them. Indexing one before that throws NullReferenceException.
-    ''' </summary>
     Dim ctrlVtaLoc(), ctrlVtaHora(), ctrlPago(), ctrlVtaSup(), ctrlSupT(), ctrlPloc(), ctrlPHora(), ctrlPPago(), ctrlPSup() As System.Windows.Forms.Control
 
     ' Plus
     Private strNumPlu, strNomPlu, strNcoPlu, strPluX As String
-    ''' <summary>
-    ''' These Double prices sit beside the Decimal copies further down, and converting between them
-    ''' can shift the last digits. For example, 0.1 + 0.2 in Double gives 0.30000000000000004, while
-    ''' in Decimal it is exactly 0.3.
-    ''' </summary>
     Private dblPr1Plu, dblPr2Plu, dblPr3Plu, dblCanPlu, dblImpPlu, dblCanPluA, dblImpPluA As Double
     Dim intJ As Integer
     Private strLinea, strClientes, strManual, strCuenta As String
@@ -233,17 +193,9 @@ Partial Public Class Form1
     ' Auxiliares
     Private dblSubtotal, dblTotal, dblIva, dblTotalIva, dblPagos As Double
     Private dblAbierto, dblSubtotalx, dblTotalx, dblCambio, dblPropina, dblCancela, dblProp As Double
-    ''' <summary>
-    ''' Like the control arrays, these have no storage until ReDim. A ReDim without Preserve also
-    ''' resets every element to 0.
-    ''' </summary>
     Dim dblTotalLoc(), dblTotalHor(), dblTotalPago(), dblTotalSup(), dblSupP() As Double
     Dim strSupT() As String
     Private intLoc, intHor As Integer
-    ''' <summary>
-    ''' These counters are subject to the same overflow check, so a running total above
-    ''' 2,147,483,647 stops with OverflowException.
-    ''' </summary>
     Private intTotClientes, intClientes, intTotCuentas, intTotPlus As Integer
 
     ' Errores
@@ -280,19 +232,11 @@ Partial Public Class Form1
 
     ' Registro
     Private strRegistroLicencia As RegistroLicencia
-    ''' <summary>
-    ''' Despite the str prefix, this field and strRegistroLicencia hold LicenciaTemporal and
-    ''' RegistroLicencia values, not strings; strRegTem below likewise holds a RegistroTem.
-    ''' </summary>
     Private strLicenciaTemporal As LicenciaTemporal
     Private strLicencia As String
     Private strEmpresa As String
     Private windir As String
     Private bolError As Boolean
-    ''' <summary>
-    ''' Because this field is not declared WithEvents, its events cannot be bound with a Handles
-    ''' clause; handlers have to be attached with AddHandler.
-    ''' </summary>
     Private ZipForge1 As ComponentAce.Compression.ZipForge.ZipForge
     Private strZip As String
     Private strUrlMan As String
@@ -336,16 +280,8 @@ Partial Public Class Form1
     Private strNomSvr As String
     ' Directorios
     Private strPathSsDat As String
-    ''' <summary>
-    ''' A StreamReader keeps its file open until it is closed or disposed, and other writers may be
-    ''' blocked from that file in the meantime.
-    ''' </summary>
     Private objStreamReader As System.IO.StreamReader
     Private objDesencriptado As Object
-    ''' <summary>
-    ''' A StreamWriter buffers its output, so text reaches the file only after Flush, Close or
-    ''' Dispose. A writer left open can leave the file short of its last lines.
-    ''' </summary>
     Private objStreamWriter As System.IO.StreamWriter
     Private objEncriptado As Object
     Private cnnBDAut As SqlConnection
@@ -390,10 +326,6 @@ Partial Public Class Form1
 
     Private strPdv As String
 
-    ''' <summary>
-    ''' Decimal keeps base-ten amounts such as 19.99 exact. Totals built from these fields therefore
-    ''' match cent sums that the Double price fields may miss by a tiny fraction.
-    ''' </summary>
     Dim decPr1Plu As Decimal
     Dim decPr2Plu As Decimal
     Dim decPr3Plu As Decimal
@@ -409,20 +341,9 @@ Partial Public Class Form1
 
 #Region " Forms generados por Windows Form Designer "
 
-    ''' <summary>
-    ''' Components added to this container are disposed together with it.
-    ''' </summary>
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents lets Handles clauses bind to these controls. Friend makes them reachable from any
-    ''' type in the same assembly, not only from this form.
-    ''' </summary>
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    ''' <summary>
-    ''' A DataGridTableStyle only takes effect when its MappingName matches the name of the table
-    ''' bound to the grid. If the names differ, the grid falls back to its default columns.
-    ''' </summary>
     Friend WithEvents DataGridTableStyle1 As System.Windows.Forms.DataGridTableStyle
     Friend WithEvents grdLoc As DataGridVistaVacia
     Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
@@ -445,10 +366,6 @@ Partial Public Class Form1
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents Label16 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' The form declares only lblLoc1 to lblLoc9 and lblPLoc1 to lblPLoc9, so any code that reaches
-    ''' these labels by number covers at most nine outlets.
-    ''' </summary>
     Friend WithEvents lblLoc9 As System.Windows.Forms.Label
     Friend WithEvents lblLoc8 As System.Windows.Forms.Label
     Friend WithEvents lblLoc7 As System.Windows.Forms.Label
@@ -492,11 +409,6 @@ Partial Public Class Form1
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents lblCuentas As System.Windows.Forms.Label
     Friend WithEvents Label77 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Hour labels run 1 to 24 with no lblHor0, while DateTime.Hour yields 0 to 23. Code that picks
-    ''' a label by hour number must shift by one or wrap one end of the range, and the same applies
-    ''' to lblPHor1 to lblPHor24.
-    ''' </summary>
     Friend WithEvents lblHor23 As System.Windows.Forms.Label
     Friend WithEvents lblHor22 As System.Windows.Forms.Label
     Friend WithEvents lblHor21 As System.Windows.Forms.Label
@@ -531,10 +443,6 @@ Partial Public Class Form1
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents Label18 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Payment labels are numbered 91 to 99. lblPago95 to lblPago97 and their lblPPago counterparts
-    ''' are declared further down with the other payment labels.
-    ''' </summary>
     Friend WithEvents lblPago94 As System.Windows.Forms.Label
     Friend WithEvents lblPago93 As System.Windows.Forms.Label
     Friend WithEvents lblPago92 As System.Windows.Forms.Label
@@ -547,10 +455,6 @@ Partial Public Class Form1
     Friend WithEvents Label20 As System.Windows.Forms.Label
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents Label22 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Each supervisor set has eight slots: lblSup, lblSupP and lblSupT all run 1 to 8, so anything
-    ''' addressing them by number covers at most eight supervisors.
-    ''' </summary>
     Friend WithEvents lblSup8 As System.Windows.Forms.Label
     Friend WithEvents lblSup7 As System.Windows.Forms.Label
     Friend WithEvents lblSup6 As System.Windows.Forms.Label
@@ -596,10 +500,6 @@ Partial Public Class Form1
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents Label41 As System.Windows.Forms.Label
     Friend WithEvents Label33 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' A System.Windows.Forms.Timer raises Tick on the UI thread. Tick handlers may touch controls
-    ''' directly, but the form stops responding for as long as a handler runs.
-    ''' </summary>
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
@@ -643,11 +543,6 @@ Partial Public Class Form1
     Friend WithEvents Conexion As System.Windows.Forms.StatusBarPanel
     Friend WithEvents Servidor As System.Windows.Forms.StatusBarPanel
     Friend WithEvents chkTrf As System.Windows.Forms.CheckBox
-    ''' <summary>
-    ''' This is a separate field from VideoCamara above. VB ignores letter case in names but not
-    ''' accents, so á and a make two distinct identifiers, and dropping the accent here would clash
-    ''' with the earlier declaration.
-    ''' </summary>
     Friend WithEvents VideoCámara As System.Windows.Forms.ToolBarButton
     Friend WithEvents lblVer As System.Windows.Forms.Label
     Friend WithEvents lblSuc As System.Windows.Forms.Label
