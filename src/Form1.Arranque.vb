@@ -437,33 +437,33 @@ Partial Public Class Form1
         ' Dir returns "" when no match exists, so utilities are copied only when absent and
         ' existing copies are never overwritten. Copy errors are not caught here.
         If Dir(Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\SNC_Export.exe", FileAttribute.Normal) = "" Then
-            str1 = strPF & strDirZalvirio & "\Comunicación Remota\TrfCnr\Transf\SNC_Export.exe"
-            str2 = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\SNC_Export.exe"
-            FileCopy(str1, str2)
+            strArchOrigen = strPF & strDirZalvirio & "\Comunicación Remota\TrfCnr\Transf\SNC_Export.exe"
+            strArchDestino = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\SNC_Export.exe"
+            FileCopy(strArchOrigen, strArchDestino)
         End If
 
         If Dir(Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\POSB_CSV", FileAttribute.Normal) = "" Then
-            str1 = strPF & strDirZalvirio & "\Comunicación Remota\TrfCnr\Transf\POSB_CSV"
-            str2 = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\POSB_CSV"
-            FileCopy(str1, str2)
+            strArchOrigen = strPF & strDirZalvirio & "\Comunicación Remota\TrfCnr\Transf\POSB_CSV"
+            strArchDestino = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\POSB_CSV"
+            FileCopy(strArchOrigen, strArchDestino)
         End If
 
         If Dir(Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\SUMPOS32.exe", FileAttribute.Normal) = "" Then
-            str1 = strPF & strDirZalvirio & "\Comunicación Remota\TrfCnr\Transf\SUMPOS32.exe"
-            str2 = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\SUMPOS32.exe"
-            FileCopy(str1, str2)
+            strArchOrigen = strPF & strDirZalvirio & "\Comunicación Remota\TrfCnr\Transf\SUMPOS32.exe"
+            strArchDestino = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\SUMPOS32.exe"
+            FileCopy(strArchOrigen, strArchDestino)
         End If
 
         If Dir(Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\notepad.exe", FileAttribute.Normal) = "" Then
-            str1 = strPF & strDirZalvirio & "\Comunicación Remota\TrfCnr\Transf\notepad.exe"
-            str2 = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\notepad.exe"
-            FileCopy(str1, str2)
+            strArchOrigen = strPF & strDirZalvirio & "\Comunicación Remota\TrfCnr\Transf\notepad.exe"
+            strArchDestino = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\notepad.exe"
+            FileCopy(strArchOrigen, strArchDestino)
         End If
 
         If Dir(Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\wget.exe", FileAttribute.Normal) = "" Then
-            str1 = strPF & "\Utilerias Sierra\Utilerias de Base de Datos SQL\wget.exe"
-            str2 = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\wget.exe"
-            FileCopy(str1, str2)
+            strArchOrigen = strPF & "\Utilerias Sierra\Utilerias de Base de Datos SQL\wget.exe"
+            strArchDestino = Mid(CurDir(), 1, 2) & "\TrfCnr\Transf\wget.exe"
+            FileCopy(strArchOrigen, strArchDestino)
         End If
 
     End Sub

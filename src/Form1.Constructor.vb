@@ -89,7 +89,7 @@ Partial Public Class Form1
         strPluToCsv = "PLUTOCSV.TXT"
         strRpt = "SUMPOS.RPT"
         strPathPos = "/Pos/"
-        strPath4 = modPathBakPos
+        strPathBakPos = modPathBakPos
         strPathPos2 = Mid(CurDir(), 1, 2) & "\Pos"
         strDestino = Mid(CurDir(), 1, 2) & "\Pos"
 

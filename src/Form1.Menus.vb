@@ -487,13 +487,13 @@ Partial Public Class Form1
                                  "Comunicación remota", MessageBoxButtons.YesNo, _
                                  MessageBoxIcon.Information)
                     If Respuesta = DialogResult.Yes Then
-                        Traer_venta2()
+                        Traer_venta()
                     End If
                 Else
-                    Traer_venta2()
+                    Traer_venta()
                 End If
             Else
-                Traer_venta2()
+                Traer_venta()
             End If
         Else
             MessageBox.Show("No existen sucursales URL", "Comunicación remota", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -509,15 +509,15 @@ Partial Public Class Form1
                         Calcular_venta()
                     Else
                         strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                        ProcesoTraer_venta2()
+                        ProcesoTraer_venta()
                     End If
                 Else
                     strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                    ProcesoTraer_venta2()
+                    ProcesoTraer_venta()
                 End If
             Else
                 strMensaje = "La venta de esta sucursal, no está instalada " & Chr(13) & "Desea traerla ?"
-                ProcesoTraer_venta2()
+                ProcesoTraer_venta()
             End If
         Else
             MessageBox.Show("No existen sucursales URL", "Comunicación remota", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -536,15 +536,15 @@ Partial Public Class Form1
                         End If
                     Else
                         strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                        ProcesoImprime_analisis2()
+                        ProcesoImprime_analisis()
                     End If
                 Else
                     strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                    ProcesoImprime_analisis2()
+                    ProcesoImprime_analisis()
                 End If
             Else
                 strMensaje = "La venta de esta sucursal, no está instalada " & Chr(13) & "Desea traerla ?"
-                ProcesoImprime_analisis2()
+                ProcesoImprime_analisis()
             End If
         Else
             MessageBox.Show("No existen sucursales URL", "Comunicación remota", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -570,15 +570,15 @@ Partial Public Class Form1
                         End If
                     Else
                         strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                        ProcesoImprime_reporte2()
+                        ProcesoImprime_reporte()
                     End If
                 Else
                     strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                    ProcesoImprime_reporte2()
+                    ProcesoImprime_reporte()
                 End If
             Else
                 strMensaje = "La venta de esta sucursal, no está instalada " & Chr(13) & "Desea traerla ?"
-                ProcesoImprime_reporte2()
+                ProcesoImprime_reporte()
             End If
         Else
             MessageBox.Show("No existen sucursales URL", "Comunicación remota", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -594,15 +594,15 @@ Partial Public Class Form1
                         frmPlus.ShowDialog()
                     Else
                         strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                        ProcesoConsultar_plus2()
+                        ProcesoConsultar_plus()
                     End If
                 Else
                     strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                    ProcesoConsultar_plus2()
+                    ProcesoConsultar_plus()
                 End If
             Else
                 strMensaje = "La venta de esta sucursal, no está instalada " & Chr(13) & "Desea traerla ?"
-                ProcesoConsultar_plus2()
+                ProcesoConsultar_plus()
             End If
         Else
             MessageBox.Show("No existen sucursales URL", "Comunicación remota", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -618,21 +618,21 @@ Partial Public Class Form1
                         frmCatPlus.ShowDialog()
                     Else
                         strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                        ProcesoConsultar_catalogo2()
+                        ProcesoConsultar_catalogo()
                     End If
                 Else
                     strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                    ProcesoConsultar_catalogo2()
+                    ProcesoConsultar_catalogo()
                 End If
             Else
                 strMensaje = "La venta de esta sucursal, no está instalada " & Chr(13) & "Desea traerla ?"
-                ProcesoConsultar_catalogo2()
+                ProcesoConsultar_catalogo()
             End If
         Else
             MessageBox.Show("No existen sucursales URL", "Comunicación remota", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
-    Private Sub Traer_venta2()
+    Private Sub Traer_venta()
         ProcesoTraer_archivos()
         If Valida_archivosTransf() = True Then
             Calcular_venta()
@@ -650,17 +650,17 @@ Partial Public Class Form1
             Restaura_ventaAnterior()
         End If
     End Sub
-    Private Sub ProcesoTraer_venta2()
+    Private Sub ProcesoTraer_venta()
         Respuesta = MessageBox.Show(strMensaje, _
                                     "Comunicación remota", MessageBoxButtons.YesNo,
                                     MessageBoxIcon.Information)
         If Respuesta = DialogResult.Yes Then
-            Traer_venta2()
+            Traer_venta()
         End If
     End Sub
 
-    Private Sub ProcesoImprime_analisis2()
-        ProcesoTraer_venta2()
+    Private Sub ProcesoImprime_analisis()
+        ProcesoTraer_venta()
         If Respuesta = DialogResult.Yes Then
             If dblTotal <> 0 Then
                 frmImp.ShowDialog()
@@ -668,8 +668,8 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ProcesoImprime_reporte2()
-        ProcesoTraer_venta2()
+    Private Sub ProcesoImprime_reporte()
+        ProcesoTraer_venta()
         If Valida_archivosTransf() = True Then
             If dblTotal <> 0 Then
                 Crear_sumpos()

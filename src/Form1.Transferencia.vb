@@ -15,16 +15,16 @@ Partial Public Class Form1
 
 #End Region
 
-    Private Sub ProcesoConsultar_plus2()
+    Private Sub ProcesoConsultar_plus()
 
-        ProcesoTraer_venta2()
+        ProcesoTraer_venta()
         If Valida_archivosTransf() = True Then
             frmPlus.ShowDialog()
         End If
     End Sub
-    Private Sub ProcesoConsultar_catalogo2()
+    Private Sub ProcesoConsultar_catalogo()
 
-        ProcesoTraer_venta2()
+        ProcesoTraer_venta()
         If Valida_archivosTransf() = True Then
             frmCatPlus.ShowDialog()
         End If
@@ -165,17 +165,17 @@ Partial Public Class Form1
                 Else
 
                     strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                    ProcesoTraer_venta2()
+                    ProcesoTraer_venta()
 
                 End If
             Else
                 strMensaje = "La venta de esta fecha, no está instalada " & Chr(13) & "Desea traerla ?"
-                ProcesoTraer_venta2()
+                ProcesoTraer_venta()
 
             End If
         Else
             strMensaje = "La venta de esta sucursal, no está instalada " & Chr(13) & "Desea traerla ?"
-            ProcesoTraer_venta2()
+            ProcesoTraer_venta()
 
         End If
     End Sub
@@ -453,7 +453,7 @@ Partial Public Class Form1
             strFue = strUrl & strPathPos & modArchHtp
             strDes = mstrPathTrf & "\" & modArchHtp
         Else 'TRAER EL ARCHIVO DE DIAS ANTERIORES
-            strFue = strUrl & strPath4 & modArchHtp
+            strFue = strUrl & strPathBakPos & modArchHtp
             strDes = mstrPathTrf & "\" & modArchHtp
         End If
 

@@ -203,7 +203,7 @@ Partial Public Class Form1
 
     Private strFechaBk, strFechaBk2, strFechaCdx, strFecha, strFechag, strHora As String
 
-    Private strTemp, strTemp2, strPath1, strPath2, strPath3, strPath4 As String
+    Private strTemp, strTemp2, strPath1, strPath2, strPath3, strPathBakPos As String
 
     Private strOrder, strPosb, strPosbxxx, strPluToCsv, strOrder1 As String
     Private strBKmmddaaaa As String
@@ -231,8 +231,8 @@ Partial Public Class Form1
     Private strRota As String
 
     ' Registro
-    Private strRegistroLicencia As RegistroLicencia
-    Private strLicenciaTemporal As LicenciaTemporal
+    Private regLicencia As RegistroLicencia
+    Private regLicenciaTemporal As LicenciaTemporal
     Private strLicencia As String
     Private strEmpresa As String
     Private windir As String
@@ -242,7 +242,7 @@ Partial Public Class Form1
     Private strUrlMan As String
 
     ' Fuente  
-    Private strPathFs, strDirZalvirio, strPF, strPathWget, str1, str2, strFuente, strDestino As String
+    Private strPathFs, strDirZalvirio, strPF, strPathWget, strArchOrigen, strArchDestino, strFuente, strDestino As String
 
     Private InstalaLicencia As claseInstalaLicencia
     Private bolErrLicPc, bolExisteLicPc As Boolean
@@ -264,7 +264,7 @@ Partial Public Class Form1
     Private strVsft As String
     Private intDias As Integer
 
-    Private strRegTem As RegistroTem
+    Private regTem As RegistroTem
 
     Private strVerSO As String
 

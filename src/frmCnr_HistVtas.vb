@@ -174,7 +174,7 @@ Partial Public Class frmCnr_HistVtas
         txtLoc.Text = modClave
         Procesa_grid()
     End Sub
-    Private Sub txtLoc_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc.TextChanged
+    Private Sub txtLoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLoc.TextChanged
         'Ejecuta filtro
         If Len(txtLoc.Text) = 3 Then
             If txtLoc.Text = "000" Then

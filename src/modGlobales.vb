@@ -17,7 +17,7 @@ Public Module modGlobales
     ' Sucursal seleccionada
     Public modClave, modNombre, modUrl, modLoc, modFecha, modHora, modAno As String
     Public modClaveRpt, modNombreRpt, modPathUrl, modPathVenta2, modArchHtp As String
-    ''' <summary>Carpeta de la sucursal con los BK de días anteriores (Form1.strPath4).</summary>
+    ''' <summary>Carpeta de la sucursal con los BK de días anteriores (Form1.strPathBakPos).</summary>
     Public Const modPathBakPos As String = "/Pos/Baks/"
     Public mTip As String = "0"
     Public modFechaMin As Date = DateSerial(2000, 1, 1)
