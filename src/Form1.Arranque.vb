@@ -34,13 +34,10 @@ Partial Public Class Form1
 
         ' Make the PointF array that defines the image's corners.
         Dim corners() As Point = { _
-            New Point(wid, 0), _
+            New Point(0, 0), _
             New Point(wid, 0), _
             New Point(0, hgt), _
             New Point(wid, hgt)}
-        ' Index 0 becomes the top-left corner, which gives the order top-left, top-right,
-        ' bottom-left, bottom-right that DrawImage expects.
-        corners(0) = New Point(0, 0)
 
         ' Translate to center the bounding box at the origin.
         Dim mid_x As Single = wid / 2
@@ -190,7 +187,7 @@ Partial Public Class Form1
             bolError = False
         Catch ex As Exception
             bolError = True
-            MessageBox.Show(ex.Message.ToString())
+            MessageBox.Show(ex.Message)
         Finally
             dapVersion.Dispose()
             cmdVersion.Dispose()
@@ -230,7 +227,7 @@ Partial Public Class Form1
                     bolError = False
                     ' Only the first column of the first row is used; Trim removes the char(100)
                     ' padding.
-                    strVector = (darVersion.GetString(0)).Trim()
+                    strVector = darVersion.GetString(0).Trim()
                 End If
             Else
                 bolError = True
@@ -261,7 +258,7 @@ Partial Public Class Form1
             bolError = False
         Catch ex As Exception
             bolError = True
-            MessageBox.Show(ex.Message.ToString())
+            MessageBox.Show(ex.Message)
         Finally
             dapVersion.Dispose()
             cmdVersion.Dispose()
@@ -284,7 +281,7 @@ Partial Public Class Form1
             dapVersion.InsertCommand = New SqlCommand(strVersion, cnnBDCnr)
             cmdVersion.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString())
+            MessageBox.Show(ex.Message)
         Finally
             dapVersion.Dispose()
             cmdVersion.Dispose()
@@ -304,7 +301,7 @@ Partial Public Class Form1
             dapVersion.UpdateCommand = New SqlCommand(strVersion, cnnBDCnr)
             cmdVersion.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString())
+            MessageBox.Show(ex.Message)
         Finally
             dapVersion.Dispose()
             cmdVersion.Dispose()
@@ -324,7 +321,7 @@ Partial Public Class Form1
             dapVersion.InsertCommand = New SqlCommand(strVersion, cnnBDCnr)
             cmdVersion.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString())
+            MessageBox.Show(ex.Message)
         Finally
             dapVersion.Dispose()
             cmdVersion.Dispose()
@@ -346,7 +343,7 @@ Partial Public Class Form1
             bolError = False
         Catch ex As Exception
             bolError = True
-            MessageBox.Show(ex.Message.ToString())
+            MessageBox.Show(ex.Message)
         Finally
             dapVersion.Dispose()
             cmdVersion.Dispose()
@@ -370,7 +367,7 @@ Partial Public Class Form1
             bolError = False
         Catch ex As Exception
             bolError = True
-            MessageBox.Show(ex.Message.ToString())
+            MessageBox.Show(ex.Message)
         Finally
             dapVersion.Dispose()
             cmdVersion.Dispose()

@@ -40,11 +40,11 @@ Partial Public Class Form1
         Catch excKzip As Exception
         End Try
         Try 'Borra archivos mdf 
-            Kill("*." & "MDF")
+            Kill("*.MDF")
         Catch excKmdf As Exception
         End Try
         Try 'Borra archivos ldf 
-            Kill("*." & "LDF")
+            Kill("*.LDF")
         Catch excKldf As Exception
         End Try
     End Sub
@@ -82,7 +82,6 @@ Partial Public Class Form1
         Finally
             cmdDatos.Dispose()
         End Try
-        cmdDatos.Dispose()
         cnnBD.Close()
         cnnBD.Dispose()
     End Function
@@ -98,7 +97,6 @@ Partial Public Class Form1
         Finally
             cmdDatos.Dispose()
         End Try
-        cmdDatos.Dispose()
         cnnBD.Close()
         cnnBD.Dispose()
     End Sub
@@ -112,8 +110,8 @@ Partial Public Class Form1
             ZipForge1.BaseDir = mstrPathTrf
             ' Only the MDF and LDF files are taken from the daily backup; other entries stay in
             ' the zip.
-            ZipForge1.ExtractFiles("*." & "MDF")
-            ZipForge1.ExtractFiles("*." & "LDF")
+            ZipForge1.ExtractFiles("*.MDF")
+            ZipForge1.ExtractFiles("*.LDF")
         Catch excBdPdvDes As Exception
         Finally
             ' CloseArchive is in Finally so a failed extract does not leave the zip open for the
@@ -214,11 +212,10 @@ Partial Public Class Form1
             dapPlu.Fill(dasPlu, "tabPlu")
             datPlu = dasPlu.Tables("tabPlu")
             If Not dasPlu Is Nothing Then
-                davPlu = New DataView
                 davPlu = dasPlu.Tables("tabPlu").DefaultView
             End If
         Catch excPlugr As Exception
-            strmsgLog = "" & excPlugr.Message.ToString
+            strmsgLog = excPlugr.Message
             Call Grabar_ErrLog()
             ' The callers then read no rows instead of the previous query's.
             davPlu = New DataView
@@ -238,11 +235,10 @@ Partial Public Class Form1
             dapPlu.Fill(dasPlu, "tabPlu")
             datPlu = dasPlu.Tables("tabPlu")
             If Not dasPlu Is Nothing Then
-                davPlu = New DataView
                 davPlu = dasPlu.Tables("tabPlu").DefaultView
             End If
         Catch excPlugr As Exception
-            strmsgLog = "" & excPlugr.Message.ToString
+            strmsgLog = excPlugr.Message
             Call Grabar_ErrLog()
         Finally
             dapPlu.Dispose()
@@ -268,7 +264,7 @@ Partial Public Class Form1
             strDatos = strCnr
             dapCnr.InsertCommand.ExecuteNonQuery()
         Catch excAltaCat As Exception
-            strmsgLog = "" & excAltaCat.Message.ToString
+            strmsgLog = excAltaCat.Message
             Call Grabar_ErrLog()
         Finally
             dapCnr.Dispose()
@@ -289,8 +285,8 @@ Partial Public Class Form1
             strDatos = strCnr
             Actualiza_datos()
         Catch excTb As Exception
-            MessageBox.Show(excTb.Message.ToString)
-            strmsgLog = "" & excTb.Message.ToString
+            MessageBox.Show(excTb.Message)
+            strmsgLog = excTb.Message
             Call Grabar_ErrLog()
         Finally
             dapCnr.Dispose()
@@ -347,14 +343,13 @@ Partial Public Class Form1
                 Label47.Text = "Ent efectivo"
                 Label65.Text = "Sal efectivo"
                 Label73.Text = "Certificados"
-                ' Index 7 depends on the toolbar button order.
-                tlbPrincipal.Buttons(7).Visible = True
+                Reporte.Visible = True
                 mnuVtaDia.Visible = True
             Case 1
                 Label47.Text = "Certificados"
                 Label65.Text = "Puntos"
                 Label73.Text = "E/S efectiv"
-                tlbPrincipal.Buttons(7).Visible = False
+                Reporte.Visible = False
                 mnuVtaDia.Visible = False
         End Select
     End Sub

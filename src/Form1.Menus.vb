@@ -374,7 +374,7 @@ Partial Public Class Form1
 
     Private Sub btnGrabarFecMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGrabarFecMin.Click
         modFechaMin = dtpFechaMin.Value.ToShortDateString
-        strFechag = Format(CDate(dtpFechaMin.Value.Date), "yyyyMMdd")
+        strFechag = Format(dtpFechaMin.Value.Date, "yyyyMMdd")
         Actualiza_FecMin()
         dtpFechaMin.Visible = False
         btnGrabarFecMin.Visible = False
@@ -444,7 +444,7 @@ Partial Public Class Form1
                                                     grdLoc.CurrentRowIndex = intI
                                                     Asigna_campos()
                                                     lblMsgLoc.Text = strClave & " " & strNombre
-                                                    lblMsgAva.Text = Format(CDbl(intJ) / CDbl(intMax), "##0.0%").ToString
+                                                    lblMsgAva.Text = Format(intJ / intMax, "##0.0%")
                                                 End Sub))
                     Borrar_archivos()
                     Descompacta_Bkmmddaaaa()

@@ -162,9 +162,7 @@ Partial Public Class Form1
             ' This overwrites strFechaBk with yyyyMMdd. The earlier MMddyyyy value is used only
             ' for strBKmmddaaaa, so that name must be built before this line.
             strFechaBk = CStr(dtpFecha.Value.Year) + Format(dtpFecha.Value.Month, "00") + Format(dtpFecha.Value.Day, "00")
-            modAno = CStr(dtpFecha.Value.Year)
             strBKaaaammdd = "BK" + strFechaBk + ".zip"
-            strFechag = Format(dtpFecha.Value.Date, "yyyyMMdd")
             ' The catalog name is BDPdv plus yyyyMMdd, matching the renamed files. With pooling
             ' off, Close ends the physical session instead of returning it to a pool.
             modstrcnnBDPdv2 = "Data Source=" + modSvrSql + ";User ID=sa;Password=" + modPswSql + ";Initial Catalog=BDPdv" + strFechaBk + ";POOLING=FALSE"
@@ -206,7 +204,7 @@ Partial Public Class Form1
                 bolError = True
             End If
         Catch ex As Exception
-            strmsgLog = "" + ex.Message.ToString
+            strmsgLog = ex.Message
             Grabar_ErrLog()
             bolError = True
         End Try
@@ -425,7 +423,7 @@ Partial Public Class Form1
                 strSum = "SELECT SUM(aCam) FROM vwCta "
                 cmdSum = New SqlCommand(strSum, cnnBDSum)
                 Calcular_decTot()
-                dblTotalPago(intK) = CDbl(dblTotalPago(intK)) + CDbl(decTot)
+                dblTotalPago(intK) = dblTotalPago(intK) + CDbl(decTot)
             End If
             intK += 1
         Loop Until intK > 9

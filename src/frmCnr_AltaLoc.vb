@@ -116,8 +116,7 @@ Public Class frmCnr_AltaLoc
     End Sub
     Private Sub tbaPrincipal_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbaPrincipal.ButtonClick
         ' Toolbar positions: 1 is Consultar, 9 Grabar, 11 Cancelar and 13 Borrar; the other
-        ' positions are separators. Reordering the buttons in the designer changes these indices,
-        ' so this list and ActivarInactivar_controles must change with it.
+        ' positions are separators. Reordering the buttons in the designer changes these indices.
         Select Case tbaPrincipal.Buttons.IndexOf(e.Button)
             Case 1 : Proceso_consulta_localizaciones() : cstrLoc.Focus()
             Case 9 : Proceso_grabar()
@@ -169,7 +168,7 @@ Public Class frmCnr_AltaLoc
                 ' The date is stored as yyyyMMdd text, e.g. 20240131. The time string follows the
                 ' current culture's long-time format.
                 strFechag = Format(Today.Date(), "yyyyMMdd")
-                strHorag = TimeOfDay.ToLongTimeString.ToString
+                strHorag = TimeOfDay.ToLongTimeString
 
                 ' No column list is given, so the 18 values must follow the table's column order:
                 ' key, name, URL, date, time, eleven zeros, camera URL, then the Pdv flag at
@@ -241,9 +240,7 @@ Public Class frmCnr_AltaLoc
     Private Sub Proceso_borrar()
         intMensaje = 1
         Exhibe_mensaje()
-        ' Respuesta holds a DialogResult. The comparison holds because DialogResult.Yes and
-        ' MsgBoxResult.Yes share the value 6.
-        If Respuesta = MsgBoxResult.Yes Then
+        If Respuesta = DialogResult.Yes Then
             Try
                 strLoc = "DELETE FROM CnrLoc WHERE CnrLoc_Clave = " & PreparaStr(txtClave.Text)
                 dapLoc.DeleteCommand = New SqlCommand(strLoc, cnnBDCnr)
@@ -331,9 +328,9 @@ Public Class frmCnr_AltaLoc
         chkPdv.Enabled = bolValor
         cStrUrl.Enabled = bolValor
         cstrUrlVideo.Enabled = bolValor
-        tbaPrincipal.Buttons(9).Enabled = bolValor
-        tbaPrincipal.Buttons(11).Enabled = bolValor
-        tbaPrincipal.Buttons(13).Enabled = bolValor
+        Grabar.Enabled = bolValor
+        Cancelar.Enabled = bolValor
+        Borrar.Enabled = bolValor
     End Sub
     Private Sub Inicializar_camposTxt()
         txtClave.Clear()
@@ -385,10 +382,10 @@ Public Class frmCnr_AltaLoc
 
         If cstrLoc.Text = "" Then
             Beep()
-            ErrorProv.SetError((cstrLoc), MsgErr(0))
+            ErrorProv.SetError(cstrLoc, MsgErr(0))
             Exit Function
         Else
-            ErrorProv.SetError((cstrLoc), "")
+            ErrorProv.SetError(cstrLoc, "")
         End If
         Return True
 
@@ -397,30 +394,30 @@ Public Class frmCnr_AltaLoc
 
         If txtClave.Text = "" Then
             Beep()
-            ErrorProv.SetError((txtClave), MsgErr(0))
+            ErrorProv.SetError(txtClave, MsgErr(0))
             Exit Function
         Else
-            ErrorProv.SetError((txtClave), "")
+            ErrorProv.SetError(txtClave, "")
         End If
         Return True
 
     End Function
     Private Sub Limpiar_ErrorProv()
 
-        ErrorProv.SetError((txtClave), "")
-        ErrorProv.SetError((cstrLoc), "")
-        ErrorProv.SetError((cStrUrl), "")
-        ErrorProv.SetError((cstrUrlVideo), "")
+        ErrorProv.SetError(txtClave, "")
+        ErrorProv.SetError(cstrLoc, "")
+        ErrorProv.SetError(cStrUrl, "")
+        ErrorProv.SetError(cstrUrlVideo, "")
 
     End Sub
     Private Function Valida_RegistroCiudad() As Boolean
 
         If cstrLoc.Text = "" Then
             Beep()
-            ErrorProv.SetError((txtClave), MsgErr(6))
+            ErrorProv.SetError(txtClave, MsgErr(6))
             Exit Function
         Else
-            ErrorProv.SetError((txtClave), "")
+            ErrorProv.SetError(txtClave, "")
         End If
         Return True
 
@@ -474,7 +471,7 @@ Public Class frmCnr_AltaLoc
                End If
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cmdLoc.Dispose()
             dapLoc.Dispose()

@@ -78,8 +78,8 @@ Public Class frmCnr_CatPlus
 
     Private Sub Inactivar_campos()
         grdPlu.Enabled = False
-        tbaPrincipal.Buttons(1).Enabled = False
-        tbaPrincipal.Buttons(3).Enabled = False
+        ExhibeTodo.Enabled = False
+        Imprimir.Enabled = False
     End Sub
 
     Private Sub Asigna_campos()
@@ -116,7 +116,6 @@ Public Class frmCnr_CatPlus
             datPlu = dasPlu.Tables("tblGrid")
 
             If Not dasPlu Is Nothing Then
-                davPlu = New DataView
                 davPlu = dasPlu.Tables("tblGrid").DefaultView
                 grdPlu.DataSource = davPlu
                 If grdPlu.CurrentRowIndex <> -1 Then grdPlu.Select(0)
@@ -138,7 +137,7 @@ Public Class frmCnr_CatPlus
         intSub = 0
         intPlu = 0
         ' The count runs over the view, so it follows the current range filter.
-        intJ = Val(davPlu.Count.ToString)
+        intJ = davPlu.Count
         For intI = 1 To intJ
             ' The current row is moved through every row, which leaves it on the last one; the
             ' block below returns it to row 0.
@@ -158,10 +157,10 @@ Public Class frmCnr_CatPlus
             End If
         Next
         lblTot.Text = davPlu.Count.ToString
-        lblSup.Text = Format(intSup, "###0").ToString
-        lblCat.Text = Format(intCat, "###0").ToString
-        lblSub.Text = Format(intSub, "###0").ToString
-        lblPlu.Text = Format(intPlu, "###0").ToString
+        lblSup.Text = Format(intSup, "###0")
+        lblCat.Text = Format(intCat, "###0")
+        lblSub.Text = Format(intSub, "###0")
+        lblPlu.Text = Format(intPlu, "###0")
         mSup = intSup
         mCat = intCat
         mSub = intSub

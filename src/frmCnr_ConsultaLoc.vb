@@ -83,7 +83,7 @@ Public Class frmCnr_ConsultaLoc
 
     Private Sub tbaPrincipal_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbaPrincipal.ButtonClick
         ' Buttons 0 and 2 are separators, so index 1 is Insertar and 3 is Imprimir. Reordering the
-        ' toolbar breaks these cases and Inactivar_campos.
+        ' toolbar breaks these cases.
         Select Case tbaPrincipal.Buttons.IndexOf(e.Button)
             Case 1 ' Boton Insertar
                 Asigna_campos()
@@ -104,8 +104,8 @@ Public Class frmCnr_ConsultaLoc
     Private Sub Inactivar_campos()
 
         grdLoc.Enabled = False
-        tbaPrincipal.Buttons(1).Enabled = False
-        tbaPrincipal.Buttons(3).Enabled = False
+        Insertar.Enabled = False
+        Imprimir.Enabled = False
     End Sub
 
     Private Sub Asigna_campos()

@@ -227,8 +227,8 @@ Partial Public Class frmCnr_HistVtas
     Private Sub Ejecuta_Proceso()
 
         'Obtiene las fechas de la selección
-        strFecha1 = Format(CDate(dtpFechaIni.Value.Date), "yyyyMMdd")
-        strFecha2 = Format(CDate(dtpFechaFin.Value.Date), "yyyyMMdd")
+        strFecha1 = Format(dtpFechaIni.Value.Date, "yyyyMMdd")
+        strFecha2 = Format(dtpFechaFin.Value.Date, "yyyyMMdd")
 
         'Prepara codición según fecha
         strFecha = "(CnrCdx_Fec >= " & PreparaStr(dtpFechaIni.Value.ToShortDateString) & " AND CnrCdx_Fec <= " & PreparaStr(dtpFechaFin.Value.ToShortDateString) & ")"
@@ -255,8 +255,8 @@ Partial Public Class frmCnr_HistVtas
         Exhibe_Totales()
 
         'Prepara valores de selección para imprimir
-        modFechaIni = Format(CDate(dtpFechaIni.Value.Date), "yyyyMMdd")
-        modFechaFin = Format(CDate(dtpFechaFin.Value.Date), "yyyyMMdd")
+        modFechaIni = Format(dtpFechaIni.Value.Date, "yyyyMMdd")
+        modFechaFin = Format(dtpFechaFin.Value.Date, "yyyyMMdd")
         ' Only the first 10 characters of the displayed date are kept.
         modFec1 = Mid(dtpFechaIni.Text, 1, 10)
         modFec2 = Mid(dtpFechaFin.Text, 1, 10)
@@ -269,7 +269,7 @@ Partial Public Class frmCnr_HistVtas
         Inicializa_tot()
 
         'Asigna total de registros
-        intJ = Val(davCdx.Count.ToString)
+        intJ = davCdx.Count
 
         ' Each row is made current in turn, so the grid's position moves while summing. The block
         ' after the loop puts it back on row 0.
@@ -306,49 +306,49 @@ Partial Public Class frmCnr_HistVtas
     Private Sub Exhibe_Totales()
 
         'Exhibe totales
-        lblRegistros.Text = Format(intJ, "###0").ToString
-        lblVentas.Text = Format(dblTot(1), "#,##0.00").ToString
-        lblIva.Text = Format(dblTot(2), "#,##0.00").ToString
-        lblAbierto.Text = Format(dblTot(3), "#,##0.00").ToString
-        lblCortesias.Text = Format(dblTot(4), "#,##0.00").ToString
-        lblCancelaciones.Text = Format(dblTot(5), "#,##0.00").ToString
-        lblPropina.Text = Format(dblTot(6), "#,##0.00").ToString
-        lblCuentas.Text = Format(dblTot(7), "###0").ToString
-        lblClientes.Text = Format(dblTot(8), "###0").ToString
-        lblPlus.Text = Format(dblTot(9), "###0").ToString
+        lblRegistros.Text = Format(intJ, "###0")
+        lblVentas.Text = Format(dblTot(1), "#,##0.00")
+        lblIva.Text = Format(dblTot(2), "#,##0.00")
+        lblAbierto.Text = Format(dblTot(3), "#,##0.00")
+        lblCortesias.Text = Format(dblTot(4), "#,##0.00")
+        lblCancelaciones.Text = Format(dblTot(5), "#,##0.00")
+        lblPropina.Text = Format(dblTot(6), "#,##0.00")
+        lblCuentas.Text = Format(dblTot(7), "###0")
+        lblClientes.Text = Format(dblTot(8), "###0")
+        lblPlus.Text = Format(dblTot(9), "###0")
 
         If intJ <> 0 Then
             ' An average is the total divided by the number of filtered records, e.g. sales of
             ' 3000 over 3 records gives 1,000.00.
-            lblVentasP.Text = Format(dblTot(1) / intJ, "#,##0.00").ToString
-            lblIvaP.Text = Format(dblTot(2) / intJ, "#,##0.00").ToString
-            lblAbiertoP.Text = Format(dblTot(3) / intJ, "#,##0.00").ToString
-            lblCortesiasP.Text = Format(dblTot(4) / intJ, "#,##0.00").ToString
-            lblCancelacionesP.Text = Format(dblTot(5) / intJ, "#,##0.00").ToString
-            lblPropinaP.Text = Format(dblTot(6) / intJ, "#,##0.00").ToString
-            lblCuentasP.Text = Format(dblTot(7) / intJ, "###0").ToString
-            lblClientesP.Text = Format(dblTot(8) / intJ, "###0").ToString
-            lblPlusP.Text = Format(dblTot(9) / intJ, "###0").ToString
+            lblVentasP.Text = Format(dblTot(1) / intJ, "#,##0.00")
+            lblIvaP.Text = Format(dblTot(2) / intJ, "#,##0.00")
+            lblAbiertoP.Text = Format(dblTot(3) / intJ, "#,##0.00")
+            lblCortesiasP.Text = Format(dblTot(4) / intJ, "#,##0.00")
+            lblCancelacionesP.Text = Format(dblTot(5) / intJ, "#,##0.00")
+            lblPropinaP.Text = Format(dblTot(6) / intJ, "#,##0.00")
+            lblCuentasP.Text = Format(dblTot(7) / intJ, "###0")
+            lblClientesP.Text = Format(dblTot(8) / intJ, "###0")
+            lblPlusP.Text = Format(dblTot(9) / intJ, "###0")
         End If
 
         If dblTot(1) <> 0 Then
             ' A percent format multiplies by 100, e.g. IVA 160 on sales of 1000 gives 0.16, shown
             ' as 16.00%.
-            lblIvaPo.Text = Format(dblTot(2) / dblTot(1), "##0.00%").ToString
-            lblAbiertoPo.Text = Format(dblTot(3) / dblTot(1), "##0.00%").ToString
-            lblCortesiasPo.Text = Format(dblTot(4) / dblTot(1), "##0.00%").ToString
-            lblCancelacionesPo.Text = Format(dblTot(5) / dblTot(1), "##0.00%").ToString
-            lblPropinaPo.Text = Format(dblTot(6) / dblTot(1), "##0.00%").ToString
+            lblIvaPo.Text = Format(dblTot(2) / dblTot(1), "##0.00%")
+            lblAbiertoPo.Text = Format(dblTot(3) / dblTot(1), "##0.00%")
+            lblCortesiasPo.Text = Format(dblTot(4) / dblTot(1), "##0.00%")
+            lblCancelacionesPo.Text = Format(dblTot(5) / dblTot(1), "##0.00%")
+            lblPropinaPo.Text = Format(dblTot(6) / dblTot(1), "##0.00%")
             If dblTot(7) <> 0 Then
                 ' This is sales per account, e.g. 1000 over 40 accounts gives 25.00. Each divisor
                 ' is checked separately so a zero count leaves its label blank.
-                lblCuentasCo.Text = Format(dblTot(1) / dblTot(7), "#,##0.00").ToString
+                lblCuentasCo.Text = Format(dblTot(1) / dblTot(7), "#,##0.00")
             End If
             If dblTot(8) <> 0 Then
-                lblClientesCo.Text = Format(dblTot(1) / dblTot(8), "#,##0.00").ToString
+                lblClientesCo.Text = Format(dblTot(1) / dblTot(8), "#,##0.00")
             End If
             If dblTot(9) <> 0 Then
-                lblPlusCo.Text = Format(dblTot(1) / dblTot(9), "#,##0.00").ToString
+                lblPlusCo.Text = Format(dblTot(1) / dblTot(9), "#,##0.00")
             End If
         End If
 
@@ -474,7 +474,7 @@ Partial Public Class frmCnr_HistVtas
                 datFecha2 = Today
             Finally
                 ' This runs whether or not MAX succeeded, before the picker limits are set.
-                dtpFechaFin.Text = CStr(datFecha2.ToShortDateString)
+                dtpFechaFin.Text = datFecha2.ToShortDateString
             End Try
 
             'Asigna valores en datepicker
@@ -484,8 +484,8 @@ Partial Public Class frmCnr_HistVtas
             dtpFechaFin.MaxDate = datFecha2
 
             'Asigna valores al campo fecha de lote actual
-            dtpFechaIni.Text = CStr(datFecha1.ToShortDateString)
-            dtpFechaFin.Text = CStr(datFecha2.ToShortDateString)
+            dtpFechaIni.Text = datFecha1.ToShortDateString
+            dtpFechaFin.Text = datFecha2.ToShortDateString
 
         Catch ex As Exception
         Finally
