@@ -145,8 +145,6 @@ Partial Public Class Form1
                 strVersion = "ALTER TABLE CnrTem ADD CnrTem_Tip char(1)"
                 Actualiza_BDCnr()
 
-                ' The Mid statement replaces one character in place; the vector keeps its length
-                ' of 100.
                 Mid(strVector, 2, 1) = "1"
                 ' The update has no WHERE clause and rewrites every row; the table is meant to
                 ' hold the single row written by Crear_VectorVersion.
@@ -386,7 +384,6 @@ Partial Public Class Form1
         ' Must precede the next line, since it sets strNomSvr.
         Asigna_modCnx()
         modNomSvr = strNomSvr
-        ' Panels are zero-based, so these are the third and fourth panels.
         sbaPrincipal.Panels.Item(2).Text = strNomSvr
         sbaPrincipal.Panels.Item(3).Text = modSvrSql
     End Sub
@@ -540,7 +537,6 @@ Partial Public Class Form1
 
     Private Sub Crear_carpeta()
 
-        ' CreateDirectory also creates any missing parent folders.
         If Not Directory.Exists(strCarpReport) Then
             Directory.CreateDirectory(strCarpReport)
         End If

@@ -443,7 +443,6 @@ Partial Public Class Form1
         End If
         ' With intTotReg at zero nothing is fetched and the report stops here.
         If intTotReg > 0 Then
-            ' Mid(CurDir(), 1, 2) keeps the drive, e.g. "D:" from "D:\Apps".
             strFue = Mid(CurDir(), 1, 2) & "\TrfCnr\Baks\" & strNum & "-" & modAno & ".zip"
             ' The day's backup is taken from the yearly archive first; it is fetched with
             ' Traer_BDPdv only when the archive or the day inside it is missing.

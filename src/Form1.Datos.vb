@@ -206,7 +206,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Copies go to the same folder with a "VA" prefix, e.g. POSB.DAT to VAPOSB.DAT. A missing
+    ''' Copies go to the same folder with a "VA" prefix, e.g. POS-B to VAPOS-B. A missing
     ''' source is skipped silently.
     ''' </summary>
     Private Sub Respalda_ventaAnterior()
@@ -310,7 +310,6 @@ Partial Public Class Form1
 
         'Verifica si existe archivo
         ChDir(mstrPathTrf)
-        ' Dir returns "" when no file matches the name, which serves as the existence check.
         If Dir(strRpt) = "" Then
             MessageBox.Show("No existe el reporte.." & strRpt, "Comunicación remota", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub

@@ -578,7 +578,6 @@ Partial Public Class Form1
 
     End Sub
     Private Sub Redondear()
-        ' Math.Round uses round-half-to-even by default.
         dblTotal = Math.Round(dblTotal, 4)
         dblIva = Math.Round(dblIva, 4)
         dblAbierto = Math.Round(dblAbierto, 4)

@@ -197,7 +197,6 @@ Partial Public Class Form1
             ' No credentials are sent and the progress UI is shown. The connection timeout is 500
             ' ms, and an existing file is overwritten.
             My.Computer.Network.DownloadFile(strFue, strDes, "", "", True, 500, True)
-            ' Dir returns an empty string when the file is absent.
             If Dir(strDes) = "" Then
                 strmsgLog = "No localizó la venta " + strFue
                 Grabar_ErrLog()
@@ -220,7 +219,6 @@ Partial Public Class Form1
     End Sub
     Private Sub Grabar_ErrLog()
         Dim bitac As StreamWriter
-        ' Mid(CurDir(), 1, 2) is the drive of the current directory, for example "C:".
         bitac = My.Computer.FileSystem.OpenTextFileWriter(Mid(CurDir(), 1, 2) + "\SierraDocs\Pdv\Bitacora_Avt.log", True)
         bitac.WriteLine(Format(Now, "dd-MMM-yyyy  HH:mm:ss  ").ToUpper + strmsgLog, False)
         bitac.Close()
