@@ -384,8 +384,8 @@ Partial Public Class Form1
         ' Must precede the next line, since it sets strNomSvr.
         Asigna_modCnx()
         modNomSvr = strNomSvr
-        sbaPrincipal.Panels.Item(2).Text = strNomSvr
-        sbaPrincipal.Panels.Item(3).Text = modSvrSql
+        Conexion.Text = strNomSvr
+        Servidor.Text = modSvrSql
     End Sub
 
     Private Sub Asigna_modCnx()

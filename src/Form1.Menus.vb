@@ -155,7 +155,7 @@ Partial Public Class Form1
             Me.Close()
             Exit Sub
         End If
-        sbaPrincipal.Panels(5).Text = mLicPc
+        sbpLicPc.Text = mLicPc
         claLic.ClaveLicencia = modClaveLicencia
         claLic.NombreFiscal = modNombreEmpresa
         claLic.Codigo = modCodigo
@@ -186,9 +186,9 @@ Partial Public Class Form1
         Crear_controles()
         Timer2.Enabled = True
         intSel = 0
-        sbaPrincipal.Panels(0).Text = modClaveLicencia
-        sbaPrincipal.Panels(1).Text = modNombreEmpresa
-        sbaPrincipal.Panels(4).Text = modRemAut
+        sbpLicencia.Text = modClaveLicencia
+        sbpEmpresa.Text = modNombreEmpresa
+        sbpLoc.Text = modRemAut
         dtpFecha.MinDate = modFechaMin.Date
         dtpFecha.MaxDate = Date.Today
         dtpFecha.Value = Today.Date.AddDays(-1)
