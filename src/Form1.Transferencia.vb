@@ -227,6 +227,8 @@ Partial Public Class Form1
     End Sub
     Private Sub Crear_back()
         ChDir(mstrPathTrf)
+        ' Today's sale comes as loose files, so there is no day's zip to archive yet.
+        If Dir(strBKmmddaaaa) = "" Then Exit Sub
 
         Try
             strZip = mstrPathBak & "\" & strNum & "-" & Mid(strBKmmddaaaa, 7, 4) & ".zip"

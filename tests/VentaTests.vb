@@ -95,6 +95,18 @@ Public Class VentaTests
             File.AppendAllText(Ruta(mstrPathTrf & "\ORDER1.QUE"), Detalle("00", "1", "10002", "30.00", "1") & vbCrLf)
             EnUI(Sub() Llamar(frm, "Proc_calcularVenta"))
             Assert.Equal({"430.00", "30.00", "7.0%"}, {frm.lblVentaTotal.Text, frm.lblHor24.Text, frm.lblPHor24.Text})
+
+            ' Hoy: la sucursal entrega sus archivos sueltos y aún no tiene BK del día; no hay mensaje.
+            web.Archivos("/Pos/POS-B.XXX") = Text.Encoding.ASCII.GetBytes(PosB())
+            web.Archivos("/Pos/POS-B") = Text.Encoding.ASCII.GetBytes(PosB())
+            web.Archivos("/Pos/ORDER.QUE") = Text.Encoding.ASCII.GetBytes(Order1())
+            mensajes = EnUI(Sub()
+                                frm.dtpFecha.Value = Today
+                                Seleccionar(frm, "101")
+                                Llamar(frm, "mnuTraerArch_Click", Nothing, EventArgs.Empty)
+                            End Sub)
+            Assert.Empty(mensajes)
+            Assert.Equal("400.00", frm.lblVentaTotal.Text)
         End Using
     End Sub
 

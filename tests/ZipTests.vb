@@ -32,6 +32,19 @@ Public Class ZipTests
                  Llamar(frm, "Descompacta_Bkmmddaaaa")
                  Assert.True(CBool(Campo(frm, "bolErrTransf")))
              End Sub)
+
+        ' Un archivo anual dañado: el error se muestra y el día queda sin borrar.
+        File.WriteAllText(Ruta(anual), "dañado")
+        File.WriteAllText(Ruta(mstrPathTrf & "\BK12142026.zip"), "BK12142026.zip")
+        Dim mensajes = EnUI(Sub()
+                                Dim frm As New Form1
+                                Asignar(frm, "strNum", "077")
+                                Asignar(frm, "strBKmmddaaaa", "BK12142026.zip")
+                                Llamar(frm, "Crear_back")
+                            End Sub)
+        Assert.Single(mensajes)
+        Assert.True(File.Exists(Ruta(mstrPathTrf & "\BK12142026.zip")))
+        File.Delete(Ruta(anual))
     End Sub
 
     <Fact>
